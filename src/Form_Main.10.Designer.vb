@@ -1,0 +1,52 @@
+Partial Class Form_Main
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripButton_TreeViewDocumentsFilter As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripComboBox_TreeViewDocumentsFilter As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripDropDownButton_TreeViewDocumentsSearchFilter As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ToolStripMenuItem_SearchAbout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_SearchEqual As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_SearchLessThan As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem_SearchGreaterThan As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabControl_RightForContent As TabControl
+    Friend WithEvents TabPage_ContentDummy As TabPage
+    Friend WithEvents TextBox_LoginInfo As TextBox
+    Friend WithEvents ToolStripButton_TreeViewDocumentsImport As ToolStripButton
+    Friend WithEvents ToolStripButton_TreeViewDocumentsExport As ToolStripButton
+    Friend WithEvents OpenFileDialog_ImportDocumentNode As OpenFileDialog
+    Friend WithEvents SaveFileDialog_ExportDocumentNode As SaveFileDialog
+    Friend WithEvents ToolStripButton_FileVersionEdit As ToolStripButton
+    Friend WithEvents PictureBox_UndoRestore As PictureBox
+    Friend WithEvents OpenFileDialog_ImportDatabaseMatrix As OpenFileDialog
+    Friend WithEvents TextBox_LoginUserAdminDefaultPasswortTip As TextBox
+    Friend WithEvents ToolStripButton_FormHelp As ToolStripButton
+    Friend WithEvents ToolStripButton_FileVersionHelp As ToolStripButton
+    Friend WithEvents NumericUpDown_DatabaseSourceBackupRemindDays As NumericUpDown
+    Friend WithEvents CheckBox_DatabaseSourceBackupRemindEnabled As CheckBox
+    Friend WithEvents TextBox_DatabaseSourceBackupRemindBackground As TextBox
+    Friend WithEvents Column_FileVersion As DataGridViewTextBoxColumn
+    Friend WithEvents Column_FileDateCreated As DataGridViewTextBoxColumn
+    Friend WithEvents Column_FileAuthor As DataGridViewTextBoxColumn
+    Friend WithEvents Column_FileExtension As DataGridViewTextBoxColumn
+    Friend WithEvents Column_FileNote As DataGridViewTextBoxColumn
+    Friend WithEvents Column_FileFooter As DataGridViewCheckBoxColumn
+    Friend WithEvents ToolStripComboBox_LinkHelp As ToolStripButton
+    Friend WithEvents TableLayoutPanel_LinkNoTargetCenter As TableLayoutPanel
+    Friend WithEvents PictureBox_LinkNoTarget As PictureBox
+    Friend WithEvents ToolStripButton_TreeViewDocumentsRename As ToolStripButton
+    Friend WithEvents ToolStripSeparator_TreeViewDocumentsF As ToolStripSeparator
+    Friend WithEvents ToolStripButton_TreeViewUsersRename As ToolStripButton
+    Friend WithEvents RichTextBox_UsersHelp As RichTextBox
+    Friend WithEvents RichTextBox_InfoConditions As RichTextBox
+    Friend WithEvents SplitContainer_Info As SplitContainer
+    Friend WithEvents WebBrowser_Info As WebBrowser
+    Friend WithEvents Panel_InfoWebBrowserPanel As Panel
+    Friend WithEvents ToolStripSeparator_FilterAndSearch1 As ToolStripSeparator
+    Friend WithEvents ToolStripButton_FilterAndSearchInfo As ToolStripButton
+    Friend WithEvents ToolStripButton_FileVersionClone As ToolStripButton
+    Friend WithEvents ToolStripButton_Help As ToolStripButton
+    Friend WithEvents GroupBox_DatabaseSourceAutoShowTreeDeepth As GroupBox
+    Friend WithEvents NumericUpDown_DatabaseSourceAutoShowTreeDeepth As NumericUpDown
+    Friend WithEvents TextBox_DatabaseSourceAutoShowTreeDeepth As TextBox
+    Friend WithEvents PictureBox_DatabaseSourceAutoShowTreeDeepth As PictureBox
+End Class

@@ -1,0 +1,53 @@
+Partial Class Form_Main
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripButton_TreeViewDocumentsMoveDown As ToolStripButton
+    Friend WithEvents ToolStripSeparator_TreeViewDocumentsD As ToolStripSeparator
+    Friend WithEvents ToolStripButton_TreeViewDocumentsCut As ToolStripButton
+    Friend WithEvents ToolStripButton_TreeViewDocumentsPaste As ToolStripButton
+    Friend WithEvents ToolStripSeparator_TreeViewDocumentsE As ToolStripSeparator
+    Friend WithEvents TabPage_TreeViewUsers As TabPage
+    Friend WithEvents ToolStripContainer_TreeViewUsers As ToolStripContainer
+    Friend WithEvents TreeView_Users As TreeView
+    Friend WithEvents ToolStrip_TreeViewUsers As ToolStrip
+    Friend WithEvents ToolStripSeparator_TreeViewUsersA As ToolStripSeparator
+    Friend WithEvents ToolStripButton_TreeViewUsersAddUser As ToolStripButton
+    Friend WithEvents ToolStripButton_TreeViewUsersDelete As ToolStripButton
+    Friend WithEvents ToolStripSeparator_TreeViewUsersB As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator_TreeViewUsersC As ToolStripSeparator
+    Friend WithEvents ImageList_LoginUserToolBar As ImageList
+    Friend WithEvents TableLayoutPanel_DatabaseSourceSettings As TableLayoutPanel
+    Friend WithEvents Button_DatabaseSourceLicenceClear As Button
+    Friend WithEvents Button_DatabaseSourceLicenceText As TextBox
+    Friend WithEvents ToolStripButton_FileVersionDeleteOnlyFile As ToolStripButton
+    Friend WithEvents ToolStripSeparator_FileC As ToolStripSeparator
+    Friend WithEvents TabPage_LicenceManager As TabPage
+    Friend WithEvents Panel_LicenceManagerScroll As Panel
+    Friend WithEvents PictureBox_LicenceManagerButtonShow As PictureBox
+    Friend WithEvents GroupBox_LicenceManagerLicenceWriter As GroupBox
+    Friend WithEvents PictureBox_LicenceManagerLicenceWriter As PictureBox
+    Friend WithEvents GroupBox_LicenceManagerLicenceTools As GroupBox
+    Friend WithEvents PictureBox_LicenceManagerLicenceTools As PictureBox
+    Friend WithEvents Button_LicenceToolImportLicences As Button
+    Friend WithEvents TextBox_LicenceToolsPassword As TextBox
+    Friend WithEvents Button_LicenceToolExportLicences As Button
+    Friend WithEvents Button_LicenceToolUnlockLicenceWriter As Button
+    Friend WithEvents Button_LicenceToolCreateBlankLicences As Button
+    Friend WithEvents PictureBox_LicenceManagerLicences As PictureBox
+    Friend WithEvents GroupBox_LicenceManagerLicences As GroupBox
+    Friend WithEvents TextBox_LicenceLicencesInfo As TextBox
+    Friend WithEvents DataGridView_Licences As DataGridView
+    Friend WithEvents TextBox_LicenceWriterInfo As TextBox
+    Friend WithEvents TextBox_LicenceWriterEmail As TextBox
+    Friend WithEvents Button_LicenceWriterSubmit As Button
+    Friend WithEvents TextBox_LicenceWriterCity As TextBox
+    Friend WithEvents TextBox_LicenceWriterStreet As TextBox
+    Friend WithEvents TextBox_LicenceWriterCompany As TextBox
+    Friend WithEvents Label_LicenceWriterLicenceEmail As Label
+    Friend WithEvents Label_LicenceWriterLicenceCity As Label
+    Friend WithEvents Label_LicenceWriterLicenceStreet As Label
+    Friend WithEvents Label_LicenceWriterLicenceCompany As Label
+    Friend WithEvents TextBox_LicenceToolsInfo As TextBox
+    Friend WithEvents NumericUpDown_LicenceToolCreateBlankLicences As NumericUpDown
+    Friend WithEvents Button_LicenceToolResetLicences As Button
+End Class
