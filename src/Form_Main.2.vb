@@ -229,7 +229,7 @@ Partial Public Class Form_Main
 
     Private Function GetSelectedLink() As Database.Link
         If IsNothing(GetSelectedDocumentNode) = True Then Return Nothing
-        If GetSelectedDocumentNode.GetNodeType <> Database.Node.NodeTypes.Link Then Return Nothing
+        If GetSelectedDocumentNode.GetNodeType <> Database.Node.NodeTypeEnum.Link Then Return Nothing
         Return GetSelectedDocumentNode.Link
     End Function
     Private Function GetSelectedDocument() As Database.Document
@@ -254,7 +254,7 @@ Partial Public Class Form_Main
         Return CType(DataGridView_Form.SelectedRows(0).Tag, Database.FormItem)
     End Function
 
-    Private Function GetSelectedDocumentFile() As Database.File
+    Private Function GetSelectedDocumentFile() As Database.DocumentFile
         If IsNothing(GetSelectedDocument) = True Then Return Nothing
         Return GetSelectedDocument.File
     End Function

@@ -30,7 +30,7 @@ Partial Public Class Form_Main
         Dim Document As Database.Document = GetSelectedDocument()
         Dim DocumentForm As Database.Form = GetSelectedDocumentForm()
         Dim DocumentFormHeaderField As Database.FormItem = GetSelectedDocumentFormItem()
-        Dim DocumentFile As Database.File = GetSelectedDocumentFile()
+        Dim DocumentFile As Database.DocumentFile = GetSelectedDocumentFile()
         Dim DocumentFileVersion As Database.FileVersion = GetSelectedDocumentFileVersion()
         Dim UserManagement As Database.User = GetSelectedUser()
 
@@ -108,7 +108,7 @@ Partial Public Class Form_Main
         ToolStripButton_TreeViewUsersMoveDown.Enabled = (UserNodeInTreeView IsNot Nothing AndAlso UserNodeInTreeView.IsMoveDownable())
         ToolStripButton_TreeViewUsersMoveUp10.Enabled = (UserNodeInTreeView IsNot Nothing AndAlso UserNodeInTreeView.IsMoveUpable10())
         ToolStripButton_TreeViewUsersMoveDown10.Enabled = (UserNodeInTreeView IsNot Nothing AndAlso UserNodeInTreeView.IsMoveDownable10())
-        ToolStripButton_TreeViewUsersRename.Enabled = (DocumentNodeInTreeView IsNot Nothing AndAlso DocumentNodeInTreeView.IsRenameable())
+        ToolStripButton_TreeViewUsersRename.Enabled = (UserNodeInTreeView IsNot Nothing AndAlso UserNodeInTreeView.IsRenameable())
 
         ' document link -----------------------------------------------------------------------------------------
         ToolStripButton_Link.Enabled = (Link IsNot Nothing AndAlso Link.IsChangeable)

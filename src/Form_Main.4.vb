@@ -280,9 +280,9 @@ Partial Public Class Form_Main
                 Else
 
                     'Eigene Definitionen
-                    PossibleFormItem = Document.Forms.FormItems.Find(Function(x) x.Value = LastFilter)
+                    PossibleFormItem = Document.Forms.FormItems.Find(Function(x) x.Name = LastFilter)
 
-                    ' The form item whose Value equals the filter name supplies the value. With no
+                    ' The form item whose Name equals the filter name supplies the value. With no
                     ' search value, the target becomes 1000000, so in About mode larger numbers
                     ' score higher. The target then stays set for the remaining tokens of this
                     ' run.
@@ -643,11 +643,11 @@ Partial Public Class Form_Main
             Me.Invoke(Sub()
                           ' The bar is shown only strictly between 0 and 1, so 0 and 1 both hide
                           ' it.
-                          Me.ToolStripProgressBar_GlobalStatus.Visible = (0 < Progress AndAlso Progress < 1)
-                          Me.ToolStripStatusLabel_GlobalStatus.Text = Message
+                          Me.ToolStripProgressBar_DatabaseSourceProgress.Visible = (0 < Progress AndAlso Progress < 1)
+                          Me.ToolStripStatusLabel_DatabaseSourceState.Text = Message
                           ' Progress is clamped to 0 to 1. With Maximum 100, 0.4 gives 40 and 1.5
                           ' gives 100.
-                          Me.ToolStripProgressBar_GlobalStatus.Value = CInt(Me.ToolStripProgressBar_GlobalStatus.Maximum * Math.Max(0, Math.Min(Progress, 1)))
+                          Me.ToolStripProgressBar_DatabaseSourceProgress.Value = CInt(Me.ToolStripProgressBar_DatabaseSourceProgress.Maximum * Math.Max(0, Math.Min(Progress, 1)))
                       End Sub)
             ' The sleep happens inside the lock, so each message stays at least Delay seconds and
             ' other callers wait. A Delay of 0.5 blocks for 500 ms.

@@ -262,7 +262,7 @@ Partial Public Class Form_Main
 
     Public Sub RefreshFileVersions()
 
-        Dim DocumentFile As Database.File = GetSelectedDocumentFile()
+        Dim DocumentFile As Database.DocumentFile = GetSelectedDocumentFile()
         If DocumentFile Is Nothing Then Exit Sub
 
         'FILL EMPTY LINES

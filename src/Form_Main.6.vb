@@ -14,7 +14,7 @@ Imports _Calrito
 Imports Path = System.IO.Path
 
 Partial Public Class Form_Main
-    Inherits Form
+    Inherits System.Windows.Forms.Form
 
     Public Sub RefreshDatabaseSettings()
         'TextBoxen aktualisieren
@@ -219,7 +219,7 @@ Partial Public Class Form_Main
                 Me.Update()
                 System.Threading.Thread.Sleep(500)
                 For Each NODE As TreeNode In TreeView_Documents.Nodes
-                    NODE.SubItemsExpand(1)
+                    NODE.SubItemsExpand(My.Settings.AutoShowTreeDeepth)
                 Next
                 If TreeView_Documents.Nodes.Count > 0 AndAlso TreeView_Documents.Nodes(0) IsNot Nothing Then TreeView_Documents.Nodes(0).EnsureVisible()
 

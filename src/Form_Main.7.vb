@@ -5,7 +5,7 @@ Imports DocManager.Database.Node
 Imports DocManager.Str
 
 Partial Public Class Form_Main
-    Inherits Form
+    Inherits System.Windows.Forms.Form
 
     Private Sub Button_DatabaseSourceResetSettings_Click(sender As Object, e As EventArgs) Handles Button_DatabaseSourceResetSettings.Click
         If MessageBox.Show("Wirklich alle Programmeinstellungen zurücksetzen?" & vbCrLf &

@@ -1,7 +1,7 @@
 Imports DocManager.Database
 
 Partial Public Class Form_Main
-    Inherits Form
+    Inherits System.Windows.Forms.Form
 
     ' =================================================================================================
     ' ContextMenuTreeView
@@ -91,9 +91,9 @@ MessageBoxIcon.Information)
             comparingValue = comparingValue.Substring(2)
         End While
 
-        ' The name must match exactly, case included, and the first match wins if names repeat. No
-        ' match yields an empty id.
-        Dim newDoc As Document = Document.GetAllDocuments.Find(Function(x) x.Name = comparingValue)
+        ' The name, or the list entry with the Id, must match exactly, case included, and the first
+        ' match wins if names repeat. No match yields an empty id.
+        Dim newDoc As Document = Document.GetAllDocuments.Find(Function(x) x.Name = comparingValue OrElse x.ToStringWithId = comparingValue)
         Dim newDocId As String = If(newDoc Is Nothing, "", newDoc.Id)
 
         ' The link target changes only when it differs. Then it changes only if the box was

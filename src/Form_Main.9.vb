@@ -1,7 +1,7 @@
 Partial Public Class Form_Main
     Inherits System.Windows.Forms.Form
 
-    Private Sub db_SearchCompleted()
+    Private Sub RefreshViewDelayedForSearchTimerTick(db As Object, e As EventArgs)
         ' db is switched off before the refresh, so RefreshView always runs with db.Enabled
         ' already False.
         db.Enabled = False

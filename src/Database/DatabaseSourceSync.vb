@@ -280,6 +280,8 @@ Namespace Database
                         If DatabaseHasNotChangedOrIsInitialInstance <> False Then
                             Form_Main.ShowMessageStausBar(0.5, "Datenbank laden ...", 0)
                             Form_Main.Invoke(Sub() Node.SetNewDatabase(CopyObject(ThisNewDatabase)))
+                            Form_Main.Invoke(Sub() Form_Main.RefreshView(True))
+                            If IsInitialSync Then Form_Main.Invoke(Sub() Form_Main.LoadAutoLogin())
                             Form_Main.ShowMessageStausBar(1, "Datenbank laden ... Ok", If(IsInitialSync = False, 1, 0))
                         End If
                         Form_Main.ShowMessageStausBar(0, "🗘③", If(IsInitialSync = False, 0.1, 0))
@@ -470,7 +472,7 @@ Namespace Database
                                                  Dim start As DateTime = Now
                                                  Dim FileVersions = FileVersion.GetAllFileVersionItems
                                                  Dim i As Integer = 0
-                                                 For Each fv In FileVersions
+                                                 For Each fv As FileVersion In FileVersions
                                                      i += 1
                                                      If IsInitialSync Then Form_Main.ShowMessageStausBar(i / FileVersions.Count, "Vorschau und Suchindex aktualisieren: Datenbankverzeichnis einlesen" & Str.Quotes(fv.GetDocumentId), 0)
                                                      DocumentPaths.Add(GetPathOfFileVersion(fv))
@@ -1307,7 +1309,7 @@ CheckIdsAgain:
             For Each ImportedNode In NodeToInsertImportedNode.GetAllChildsNodesInclusiveThisNode(Nothing, Nothing)
                 Try
                     If ImportedNode.GetDocumentOrLinkedDocument Is Nothing Then Continue For
-                    For Each fv In ImportedNode.GetDocumentOrLinkedDocument.File.FileVersions
+                    For Each fv As FileVersion In ImportedNode.GetDocumentOrLinkedDocument.File.FileVersions
                         fv.FileExist(True)
                     Next
                 Catch ex As Exception

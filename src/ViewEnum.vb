@@ -1,0 +1,8 @@
+Public Enum ViewEnum
+    Login
+    DatabaseSource
+    Documents
+    Users
+    Information
+    Licencegenerator
+End Enum
