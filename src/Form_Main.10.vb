@@ -168,11 +168,7 @@ Partial Public Class Form_Main
         FolderBrowserDialog_SelectDirectory.SelectedPath = ""
         FolderBrowserDialog_SelectDirectory.Description = "Ordner auswählen, in den die bisher ausgestellten Lizenzen exportiert werden sollen."
         If FolderBrowserDialog_SelectDirectory.ShowDialog = DialogResult.OK Then
-            Dim Counter As Integer = 0
-            For Each CreatedLicence In Licence.GetAllCreatedLicences
-                Counter += 1
-                CreatedLicence.ToFile(FolderBrowserDialog_SelectDirectory.SelectedPath & "\" & Str.GetFileNameWithoutIllegalChars(Counter & " " & CreatedLicence.Company & " " & CreatedLicence.ApplicationName) & Licence.FileExtension)
-            Next
+            Licence.ExportCreatedLicences(FolderBrowserDialog_SelectDirectory.SelectedPath & "\")
         End If
     End Sub
 

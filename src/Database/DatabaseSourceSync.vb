@@ -31,7 +31,7 @@ Namespace Database
         Private DatabaseEncryptionHasChanged As Boolean = False
         Private Thread As New System.Threading.Thread(AddressOf RefreshDatabaseThreadRoutine)
         Public SyncLockUndoThreadIsRunning As New Object
-        Public TemporaryDirectory As String = Path.GetTempPath() & "Doc-Manager\"
+        Public TemporaryDirectory As String = Path.GetTempPath() & "Doc-Manager" & Path.DirectorySeparatorChar
 
         Public Function GetCurrentCloudPath() As String
             SyncLock _CloudPath
@@ -204,6 +204,7 @@ Namespace Database
                         Form_Main.Invoke(Sub()
                                              If NewSelectedDatabase IsNot Nothing Then
                                                  Node.SetNewDatabase(NewSelectedDatabase)
+                                                 Form_Main.RefreshView(True)
                                                  NewDatabaseLoaded = True
                                                  NewSelectedDatabase = Nothing
                                              End If
@@ -1480,6 +1481,7 @@ CheckIdsAgain:
             My.Settings.DatabaseSourceCloudPath = NewPath
             My.Settings.Save()
             User.SetCurrentUser(Nothing)
+            DatabaseUndo.ClearUndo(True)
             ThreadStartTrigger = True
             If IsPathEmpty(NewPath) = True And IsPathWriteable(NewPath) = True Then
                 MessageBox.Show("Eine neue Datenbank wird im Ordner " & Str.Quotes(NewPath) & " angelegt.", "Neue Datenbank wird angelegt", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -81,6 +81,14 @@ Namespace Database
             IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(GetCreatedLicencesFilePath))
             ObjectToFile(GetCreatedLicencesFilePath, Licences)
         End Sub
+        ''' <summary>Writes each created licence as a licence file into the folder.</summary>
+        Public Shared Sub ExportCreatedLicences(FolderPath As String)
+            Dim Counter As Integer = 0
+            For Each CreatedLicence In GetAllCreatedLicences()
+                Counter += 1
+                CreatedLicence.ToFile(FolderPath & Str.GetFileNameWithoutIllegalChars(Counter & " " & CreatedLicence.Company & " " & CreatedLicence.ApplicationName) & FileExtension)
+            Next
+        End Sub
 #End Region
 
     End Class

@@ -62,7 +62,13 @@ Public Class Program
     End Sub
     Public Shared Sub WaitFor(Condition As Func(Of Boolean), Optional Seconds As Integer = 60)
         Dim Start As Date = Now
-        While Not Ui(Condition)
+        While Not Ui(Function()
+                         Try
+                             Return Condition()
+                         Catch ex As Exception
+                             Return False
+                         End Try
+                     End Function)
             If Now.Subtract(Start).TotalSeconds > Seconds Then Throw New TimeoutException("Die Bedingung wurde nicht erfüllt.")
             Thread.Sleep(100)
         End While
@@ -73,14 +79,53 @@ Public Class Program
         Return Folder
     End Function
 
-    ''' <summary>Makes a new database in an empty folder, as choosing that folder does, and waits until it is loaded.</summary>
-    Public Shared Function NewDatabase() As String
-        Dim Folder As String = NewFolder()
+    ''' <summary>Chooses the folder as database folder, as the folder button does, and waits until its database is loaded.</summary>
+    Public Shared Function OpenDatabase(Folder As String) As String
         Answer = DialogResult.Yes
         Ui(Sub() DatabaseSourceSync.SetCloudPath(Folder))
         WaitFor(Function() IO.File.Exists(Folder & "$database.xml") AndAlso DatabaseSourceSync.GetCurrentCloudPath = Folder AndAlso
                     DatabaseSourceSync.DatabaseInCloudPahtOk AndAlso Node.GetRootNode IsNot Nothing AndAlso Not DatabaseSourceSync.IsSyncing)
         Return Folder
+    End Function
+    ''' <summary>Makes a new database in an empty folder and waits until it is loaded.</summary>
+    Public Shared Function NewDatabase() As String
+        Return OpenDatabase(NewFolder())
+    End Function
+    ''' <summary>Waits until the sync thread has saved the database as it is now.</summary>
+    Public Shared Sub WaitSaved(Folder As String)
+        WaitFor(Function()
+                    Try
+                        Return Not DatabaseSourceSync.IsSyncing AndAlso IsSerializedStringEqual(FileToObject(Folder & "$database.xml", GetType(Node)), Node.GetRootNode)
+                    Catch ex As Exception
+                        Return False
+                    End Try
+                End Function)
+    End Sub
+    ''' <summary>Adds a document below Parent (the documents root by default) as the add button does, and names it.</summary>
+    Public Shared Function AddDocument(Name As String, Optional Parent As Node = Nothing) As Node
+        Return Ui(Function()
+                      If Parent Is Nothing Then Parent = Node.GetDocumentsRootNode
+                      Parent.AddNewNode(Node.NodeTypeEnum.Document, MainForm.TreeView_Documents, True)
+                      Dim NewNode As Node = Parent.Nodes.Last
+                      NewNode.Document.Name = Name
+                      Return NewNode
+                  End Function)
+    End Function
+    ''' <summary>A new database with the default administrator logged in.</summary>
+    Public Shared Function NewDatabaseLoggedIn() As String
+        Dim Folder As String = NewDatabase()
+        Login(User.GetAdminDefaultUserName, User.GetAdminDefaultPassword)
+        Return Folder
+    End Function
+    ''' <summary>Runs one of the main window's event handlers on the UI thread, as its control would.</summary>
+    Public Shared Sub Handler(Name As String, Sender As Object, Optional Args As EventArgs = Nothing)
+        Dim Method = GetType(Form_Main).GetMethod(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance)
+        Ui(Sub() Method.Invoke(MainForm, {Sender, If(Args, EventArgs.Empty)}))
+    End Sub
+    Public Shared Function LastMessage() As String
+        SyncLock MessageBoxTexts
+            Return MessageBoxTexts.LastOrDefault
+        End SyncLock
     End Function
     Public Shared Sub Login(Name As String, Password As String)
         Ui(Sub()
