@@ -15,12 +15,12 @@ Partial Public Class Form_Main
         Next
     End Sub
 
-    ''' <summary>The document and link nodes below a tree node, in tree order.</summary>
+    ''' <summary>The document and link nodes of a tree node and below it, in tree order.</summary>
     Private Function GetListOfTokenNodeFromTreeViewNode(TreeViewNode As TreeNode, TokenNodes As List(Of Database.Node)) As List(Of Database.Node)
         If TokenNodes Is Nothing Then TokenNodes = New List(Of Database.Node)
+        Dim Node As Database.Node = TreeViewNode.Tag
+        If Node IsNot Nothing AndAlso (Node.GetNodeType = Database.Node.NodeTypeEnum.Document OrElse Node.GetNodeType = Database.Node.NodeTypeEnum.Link) Then TokenNodes.Add(Node)
         For Each SubTreeViewNode As TreeNode In TreeViewNode.Nodes
-            Dim Node As Database.Node = SubTreeViewNode.Tag
-            If Node IsNot Nothing AndAlso (Node.GetNodeType = Database.Node.NodeTypeEnum.Document OrElse Node.GetNodeType = Database.Node.NodeTypeEnum.Link) Then TokenNodes.Add(Node)
             GetListOfTokenNodeFromTreeViewNode(SubTreeViewNode, TokenNodes)
         Next
         Return TokenNodes

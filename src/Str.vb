@@ -15,10 +15,10 @@ Public Module Str
     Public Function GetOnlyLettersAndNumbersAndSpaceOfString(Text As String) As String
         Return String.Concat(Text.Where(Function(x) Char.IsLetterOrDigit(x) OrElse x = " "c))
     End Function
-    ''' <summary>The first number in the text, its unit left out ("12,5 kg" gives 12.5); NaN when there is none.</summary>
+    ''' <summary>The number of a text that is a number with a unit ("12,5 kg" gives 12.5); NaN for any other text, a date too.</summary>
     Public Function GetValueWithoutUnit(Text As String) As Double
-        Dim Number As Match = Regex.Match(If(Text, ""), "[-+]?\d+([.,]\d+)?")
+        Dim Number As Match = Regex.Match(If(Text, ""), "^\s*([-+]?\d+([.,]\d+)?)\s*[^\d]*$")
         If Not Number.Success Then Return Double.NaN
-        Return Double.Parse(Number.Value.Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
+        Return Double.Parse(Number.Groups(1).Value.Replace(",", "."), Globalization.CultureInfo.InvariantCulture)
     End Function
 End Module

@@ -1481,7 +1481,7 @@ CheckIdsAgain:
             My.Settings.DatabaseSourceCloudPath = NewPath
             My.Settings.Save()
             User.SetCurrentUser(Nothing)
-            DatabaseUndo.ClearUndo(True)
+            DatabaseUndo.ClearUndo(NewPath)
             ThreadStartTrigger = True
             If IsPathEmpty(NewPath) = True And IsPathWriteable(NewPath) = True Then
                 MessageBox.Show("Eine neue Datenbank wird im Ordner " & Str.Quotes(NewPath) & " angelegt.", "Neue Datenbank wird angelegt", MessageBoxButtons.OK, MessageBoxIcon.Information)

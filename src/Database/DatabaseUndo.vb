@@ -2,19 +2,32 @@ Namespace Database
     ''' <summary>The database as it was before each saved change of the user, newest last.</summary>
     Public Module DatabaseUndo
         Private ReadOnly UndoDatabasePoints As New List(Of Node)
-        ''' <summary>The next point is no change of the user: the save of a restored point, or the database left behind by choosing another.</summary>
+        ''' <summary>The next point is the save of a restored point, no change of the user.</summary>
         Private SkipNextUndoDatabasePoint As Boolean
+        ''' <summary>
+        ''' The database folder chosen last, until the sync thread has loaded it: points made until then
+        ''' are of the database left behind, or its loading, and no changes of the user.
+        ''' </summary>
+        Private ChosenDatabasePath As String = Nothing
 
         Public Sub CreateUndoDatabasePoint(Database As Node)
             If SkipNextUndoDatabasePoint Then
                 SkipNextUndoDatabasePoint = False
+            ElseIf ChosenDatabasePath IsNot Nothing Then
+                If DatabaseSourceSync.GetCurrentCloudPath = ChosenDatabasePath Then ChosenDatabasePath = Nothing
             ElseIf Database IsNot Nothing Then
                 UndoDatabasePoints.Add(Database)
             End If
         End Sub
-        Public Sub ClearUndo(Optional SkipNextPoint As Boolean = False)
+        ''' <summary>Forgets every point; given the folder of a database just chosen, also those to come until it is loaded.</summary>
+        Public Sub ClearUndo(Optional NewDatabasePath As String = Nothing)
             UndoDatabasePoints.Clear()
-            SkipNextUndoDatabasePoint = SkipNextPoint
+            SkipNextUndoDatabasePoint = False
+            If NewDatabasePath IsNot Nothing Then
+                ChosenDatabasePath = NewDatabasePath
+            ElseIf DatabaseSourceSync.GetCurrentCloudPath = ChosenDatabasePath Then
+                ChosenDatabasePath = Nothing
+            End If
         End Sub
         ''' <summary>Hands the newest point to the sync thread as the new database and drops it; with none left, nothing happens.</summary>
         Public Function RestoreUndoDatabasePoint() As Boolean

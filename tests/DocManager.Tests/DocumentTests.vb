@@ -73,6 +73,7 @@ Public Class DocumentTests
         Dim Folder As String = Program.NewDatabaseLoggedIn()
         Dim A As Node = Program.AddDocument("A"), B As Node = Program.AddDocument("B")
         Program.Ui(Sub() A.Document.File.AddNewFileVersion(TestFiles.Png(Program.NewFolder() & "Bild.png")))
+        Program.WaitFor(Function() IO.File.Exists(Folder & "1.1.png.preview.dat"))
         Assert.True(Program.Ui(Function() A.Document.ChangeDocumentId("A-100")))
         Assert.True(IO.File.Exists(Folder & "A-100.1.png.dat"))
         Assert.False(IO.File.Exists(Folder & "1.1.png.dat"))

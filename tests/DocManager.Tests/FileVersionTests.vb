@@ -21,8 +21,7 @@ Public Class FileVersionTests
         Dim Picture As Document = AddWithVersion("Foto", TestFiles.Png(Source & "Foto.png"))
         Program.WaitFor(Function() Word.File.GetSearchContent.Contains("Kreiselpumpe") AndAlso Excel.File.GetSearchContent.Contains("Schraubenliste") AndAlso
                             Slides.File.GetSearchContent.Contains("Jahresplanung"), 120)
-        Dim PicturePreview As String = Program.Ui(Function() DatabaseSourceSync.CopyFileVersionPreviewFileToTempPathAndReturnPath(Picture.File.GetJungestFileVersion))
-        Program.WaitFor(Function() IO.File.Exists(PicturePreview) AndAlso IO.File.ReadAllText(PicturePreview).Contains("/Image"), 60)
+        Program.WaitFor(Function() IO.File.ReadAllText(DatabaseSourceSync.CopyFileVersionPreviewFileToTempPathAndReturnPath(Picture.File.GetJungestFileVersion)).Contains("/Image"), 60)
         Assert.StartsWith("%PDF", IO.File.ReadAllText(Program.Ui(Function() DatabaseSourceSync.CopyFileVersionPreviewFileToTempPathAndReturnPath(Word.File.GetJungestFileVersion))))
     End Sub
 

@@ -34,7 +34,7 @@ Public Class SearchTests
         Assert.Equal("Absperrventil", TopAfterSearch("12,5 kg", "Gewicht", "Equal"))
         Assert.Equal("Absperrventil", TopAfterSearch("20", "Gewicht", "LessThan"))
         Assert.Equal("Getriebe", TopAfterSearch("50", "Gewicht", "GreaterThan"))
-        Assert.Equal("Getriebe", TopAfterSearch("", "Name alphabetisch"))
+        Assert.Equal("Absperrventil", TopAfterSearch("", "Name alphabetisch"))
         Program.Ui(Sub() Program.MainForm.ToolStripButton_TreeViewDocumentsSearchAndFilterClear.PerformClick())
         Assert.Equal({"Dokumente"}, Program.Ui(Function() Program.MainForm.TreeView_Documents.Nodes.Cast(Of TreeNode).Select(Function(x) x.Text).ToArray))
         Assert.Equal(3, Program.Ui(Function() Program.MainForm.TreeView_Documents.Nodes(0).Nodes.Count))
@@ -69,7 +69,8 @@ Public Class SearchTests
     <Fact>
     Public Sub NumbersAreReadWithoutTheirUnitAndTextWithoutANumberIsNaN()
         Assert.Equal(12.5, Str.GetValueWithoutUnit("12,5 kg"))
-        Assert.Equal(-3.0, Str.GetValueWithoutUnit("ca. -3 °C"))
+        Assert.Equal(-3.0, Str.GetValueWithoutUnit("-3 °C"))
         Assert.True(Double.IsNaN(Str.GetValueWithoutUnit("kein Wert")))
+        Assert.True(Double.IsNaN(Str.GetValueWithoutUnit("15.12.2026 10:30")))
     End Sub
 End Class

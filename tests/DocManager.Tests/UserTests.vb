@@ -36,7 +36,11 @@ Public Class UserTests
         Program.NewDatabaseLoggedIn()
         Program.Ui(Sub() Program.MainForm.CheckBox_LoginAutoLogin.Checked = True)
         Assert.NotEqual(User.GetAdminDefaultPassword, DocManager.My.MySettings.Default.AutoLoginPassword)
-        Program.Login("", "")
+        ' As on the next start: nobody logged in, the boxes empty.
+        Program.Ui(Sub()
+                       User.SetCurrentUser(Nothing)
+                       Program.MainForm.TextBox_LoginUserPassword.Text = ""
+                   End Sub)
         Assert.Null(CurrentUserName)
         Program.Ui(Sub() Program.MainForm.LoadAutoLogin())
         Assert.Equal(User.GetAdminDefaultUserName, CurrentUserName)
