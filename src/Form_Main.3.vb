@@ -328,6 +328,8 @@ Partial Public Class Form_Main
         If AddRemoveAllPagesNeeded Then
             ' Taken before Clear, because Clear removes the selected page.
             Dim View As TabPage = TabControl.SelectedTab
+            ' Mono's TabControl fails when the pages are cleared while one of its controls has the focus.
+            If TabControl.ContainsFocus Then NoFocus.Focus()
             TabControl.TabPages.Clear()
             TabControl.TabPages.AddRange(TabPages)
             ' The previous tab is reselected only if it is part of the new set.
