@@ -140,8 +140,8 @@ Namespace Database
             Return IsInDocumentsTree() AndAlso User.HasCurrentUserPermissionToAccessLevel(User.AccessLevelEnum.Viewer)
         End Function
         Public Function IsAddable() As Boolean
-            If NodeType = NodeTypeEnum.User Then Return Me Is GetUsersRootNode() AndAlso DatabaseInfo.IsDatabaseChangeable(User.AccessLevelEnum.Manager)
-            Return NodeType = NodeTypeEnum.Document AndAlso DatabaseInfo.IsDatabaseChangeable(User.AccessLevelEnum.Manager)
+            ' A user is always added below the users root, whichever user is selected.
+            Return (NodeType = NodeTypeEnum.Document OrElse NodeType = NodeTypeEnum.User) AndAlso DatabaseInfo.IsDatabaseChangeable(User.AccessLevelEnum.Manager)
         End Function
         Public Function IsDeleteable() As Boolean
             If IsRoot() OrElse Not DatabaseInfo.IsDatabaseChangeable(User.AccessLevelEnum.Administrator) Then Return False

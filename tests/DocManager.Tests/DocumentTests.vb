@@ -55,6 +55,20 @@ Public Class DocumentTests
     End Sub
 
     <Fact>
+    Public Sub MoveButtonMovesByOneAndADoubleClickByTenWithoutTheSingleMove()
+        Program.NewDatabaseLoggedIn()
+        Dim Nodes As Node() = Enumerable.Range(1, 12).Select(Function(x) Program.AddDocument("D" & x)).ToArray
+        Dim Form As Form_Main = Program.MainForm
+        Program.Handler("ToolStripButton_TreeView_Any_MoveUpDown_Click", Form.ToolStripButton_TreeViewDocumentsMoveUp)
+        Assert.Equal(10, Program.Ui(Function() Root.Nodes.IndexOf(Nodes(11))))
+        Program.Handler("ToolStripButton_TreeView_Any_MoveUp10_Click", Form.ToolStripButton_TreeViewDocumentsMoveUp)
+        Program.Handler("ToolStripButton_TreeView_Any_MoveUpDown_Click", Form.ToolStripButton_TreeViewDocumentsMoveUp)
+        Assert.Equal(0, Program.Ui(Function() Root.Nodes.IndexOf(Nodes(11))))
+        Program.Handler("ToolStripButton_TreeView_Any_MoveUpDown_Click", Form.ToolStripButton_TreeViewDocumentsMoveDown)
+        Assert.Equal(1, Program.Ui(Function() Root.Nodes.IndexOf(Nodes(11))))
+    End Sub
+
+    <Fact>
     Public Sub CutNodeIsPastedUnderTheSelectedNodeButNeverIntoItsOwnSubtree()
         Program.NewDatabaseLoggedIn()
         Dim A As Node = Program.AddDocument("A"), B As Node = Program.AddDocument("B")
