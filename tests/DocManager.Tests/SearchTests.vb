@@ -9,7 +9,7 @@ Public Class SearchTests
                        Program.MainForm.ToolStripDropDownButtonLoadValue(Program.MainForm.ToolStripDropDownButton_TreeViewDocumentsSearchFilter, Mode)
                        Program.MainForm.ToolStripTextBox_TreeViewDocumentsSearch.Text = Text
                    End Sub)
-        Threading.Thread.Sleep(1500)
+        Threading.Thread.Sleep(2500)
         Return Program.Ui(Function() CType(Program.MainForm.TreeView_Documents.Nodes(0).Tag, Node).ToString)
     End Function
     Private Shared Sub AddWithWeight(Name As String, Id As String, Weight As String)
