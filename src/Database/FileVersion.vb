@@ -106,26 +106,23 @@ Namespace Database
         Public Function IsSaveable() As Boolean
             Return IsOpenable()
         End Function
-        Private Function IsChangeable(Level As User.AccessLevelEnum) As Boolean
-            Return DatabaseInfo.IsDatabaseChangeable(Level)
-        End Function
         Public Function IsCloneable() As Boolean
-            Return FileExist(False) AndAlso IsChangeable(User.AccessLevelEnum.Manager)
+            Return FileExist(False) AndAlso DatabaseInfo.IsDatabaseChangeable(User.AccessLevelEnum.Manager)
         End Function
         Public Function IsReplaceable() As Boolean
-            Return IsChangeable(User.AccessLevelEnum.Manager)
+            Return DatabaseInfo.IsDatabaseChangeable(User.AccessLevelEnum.Manager)
         End Function
         Public Function IsEditable() As Boolean
-            Return FileExist(False) AndAlso IsChangeable(User.AccessLevelEnum.Manager)
+            Return FileExist(False) AndAlso DatabaseInfo.IsDatabaseChangeable(User.AccessLevelEnum.Manager)
         End Function
         Public Function IsLinkableChangeable() As Boolean
-            Return FileExist(False) AndAlso IsChangeable(User.AccessLevelEnum.Manager)
+            Return FileExist(False) AndAlso DatabaseInfo.IsDatabaseChangeable(User.AccessLevelEnum.Manager)
         End Function
         Public Function IsDeleteable() As Boolean
-            Return IsChangeable(User.AccessLevelEnum.Administrator)
+            Return DatabaseInfo.IsDatabaseChangeable(User.AccessLevelEnum.Administrator)
         End Function
         Public Function IsDeleteableFileOnly() As Boolean
-            Return FileExist(False) AndAlso IsChangeable(User.AccessLevelEnum.Administrator)
+            Return FileExist(False) AndAlso DatabaseInfo.IsDatabaseChangeable(User.AccessLevelEnum.Administrator)
         End Function
         ''' <summary>The formats whose footer the sync thread writes: Word and Excel.</summary>
         Public Function IsFooterAddable() As Boolean

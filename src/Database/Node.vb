@@ -82,9 +82,8 @@ Namespace Database
             Next
             Return RecursiveAllNodes
         End Function
-        ''' <summary>The node whose Nodes hold this one, searched below SearchRoot (Nothing: the database root).</summary>
+        ''' <summary>The node whose Nodes hold this one, searched below SearchRoot (Nothing: the database root); every caller passes UseTreeView False.</summary>
         Public Function GetParentNode(UseTreeView As Boolean, SearchRoot As Node) As Node
-            If UseTreeView AndAlso BindedTreeViewNode IsNot Nothing AndAlso BindedTreeViewNode.Parent IsNot Nothing Then Return BindedTreeViewNode.Parent.Tag
             If SearchRoot Is Nothing Then SearchRoot = RootNode
             If SearchRoot Is Nothing Then Return Nothing
             Return SearchRoot.GetAllChildsNodesInclusiveThisNode(Nothing, Function(x) x.Nodes.Contains(Me)).FirstOrDefault
@@ -167,11 +166,13 @@ Namespace Database
             Return NodeType = NodeTypeEnum.Document AndAlso DatabaseInfo.IsDatabaseChangeable(User.AccessLevelEnum.Manager)
         End Function
         Public Function IsMoveUpable() As Boolean
-            Return Not IsRoot() AndAlso GetParentNode(False, Nothing) IsNot Nothing AndAlso GetParentNode(False, Nothing).Nodes.IndexOf(Me) > 0 AndAlso
+            Dim ParentNode As Node = GetParentNode(False, Nothing)
+            Return Not IsRoot() AndAlso ParentNode IsNot Nothing AndAlso ParentNode.Nodes.IndexOf(Me) > 0 AndAlso
                 DatabaseInfo.IsDatabaseChangeable(User.AccessLevelEnum.Manager)
         End Function
         Public Function IsMoveDownable() As Boolean
-            Return Not IsRoot() AndAlso GetParentNode(False, Nothing) IsNot Nothing AndAlso GetParentNode(False, Nothing).Nodes.IndexOf(Me) < GetParentNode(False, Nothing).Nodes.Count - 1 AndAlso
+            Dim ParentNode As Node = GetParentNode(False, Nothing)
+            Return Not IsRoot() AndAlso ParentNode IsNot Nothing AndAlso ParentNode.Nodes.IndexOf(Me) < ParentNode.Nodes.Count - 1 AndAlso
                 DatabaseInfo.IsDatabaseChangeable(User.AccessLevelEnum.Manager)
         End Function
         ''' <summary>A move by ten stops at the end, so it is possible wherever a move by one is.</summary>
