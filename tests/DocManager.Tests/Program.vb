@@ -101,13 +101,17 @@ Public Class Program
                     End Try
                 End Function)
     End Sub
-    ''' <summary>Adds a document below Parent (the documents root by default) as the add button does, and names it.</summary>
+    ''' <summary>
+    ''' Adds a document below Parent (the documents root by default) as the add button does, and names it; its change
+    ''' date is taken at once, as the sync thread does when it sees the change, so no later round saves that alone.
+    ''' </summary>
     Public Shared Function AddDocument(Name As String, Optional Parent As Node = Nothing) As Node
         Return Ui(Function()
                       If Parent Is Nothing Then Parent = Node.GetDocumentsRootNode
                       Parent.AddNewNode(Node.NodeTypeEnum.Document, MainForm.TreeView_Documents, True)
                       Dim NewNode As Node = Parent.Nodes.Last
                       NewNode.Document.Name = Name
+                      NewNode.Document.GetLastChangeDate()
                       Return NewNode
                   End Function)
     End Function

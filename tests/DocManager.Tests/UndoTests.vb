@@ -16,7 +16,10 @@ Public Class UndoTests
         Program.OpenDatabase(Folder)
         Program.Login(User.GetAdminDefaultUserName, User.GetAdminDefaultPassword)
         Dim Plan As Node = Program.Ui(Function() Node.GetDocumentsRootNode.Nodes.Single)
-        Program.Ui(Sub() Plan.Document.Name = "Plan neu")
+        Program.Ui(Sub()
+                       Plan.Document.Name = "Plan neu"
+                       Plan.Document.GetLastChangeDate()
+                   End Sub)
         Program.WaitSaved(Folder)
         Program.AddDocument("Skizze")
         Program.WaitSaved(Folder)
