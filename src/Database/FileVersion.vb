@@ -39,7 +39,8 @@ Namespace Database
         ''' <summary>The footer the sync thread writes into the file; empty while the footer is off.</summary>
         Public Function GetFooterString() As String
             If Not FooterEnabled OrElse Not IsFooterAddable() Then Return ""
-            Return GetDocumentName() & " (ID " & GetDocumentId() & ", Version " & GetDocumentVersion() & ")"
+            Dim Doc As Document = GetRelatedDocument()
+            Return Doc.Name & " (ID " & Doc.Id & ", Version " & GetDocumentVersion() & ")"
         End Function
 
         ''' <summary>Whether the version's file is in the database folder; Refresh looks again.</summary>
@@ -54,10 +55,11 @@ Namespace Database
         End Sub
 
         Public Function CloneFileVersion() As FileVersion
-            Dim NewFileVersion As New FileVersion With {.VersionNumber = GetRelatedFile.GetNextVersionNumber, .FileExtension = FileExtension, .Note = Note}
-            GetRelatedFile.FileVersions.Insert(0, NewFileVersion)
+            Dim RelatedFile As DocumentFile = GetRelatedFile()
+            Dim NewFileVersion As New FileVersion With {.VersionNumber = RelatedFile.GetNextVersionNumber, .FileExtension = FileExtension, .Note = Note}
+            RelatedFile.FileVersions.Insert(0, NewFileVersion)
             If Not DatabaseSourceSync.CloneFileVersion(Me, NewFileVersion) Then
-                GetRelatedFile.FileVersions.Remove(NewFileVersion)
+                RelatedFile.FileVersions.Remove(NewFileVersion)
                 Return Nothing
             End If
             NewFileVersion.FileExist(True)

@@ -25,12 +25,7 @@ Namespace Database
 
         ''' <summary>Adds a field after the one at Index, or at the end for -1.</summary>
         Public Sub AddNewFormItem(Index As Integer)
-            Dim Name As String = "Neues Feld"
-            Dim Counter As Integer = 1
-            While FormItems.Exists(Function(x) x.Name = Name)
-                Counter += 1
-                Name = "Neues Feld " & Counter
-            End While
+            Dim Name As String = Str.GetFreeName("Neues Feld", Function(Candidate) FormItems.Exists(Function(x) x.Name = Candidate))
             FormItems.Insert(If(Index < 0, FormItems.Count, Index + 1), New FormItem With {.Name = Name})
         End Sub
         ''' <summary>Gives this form the template: its fields are added and marked, the others unmarked.</summary>
@@ -48,14 +43,7 @@ Namespace Database
         End Sub
         ''' <summary>Makes a new template of this form's fields; an empty name gets a free default one.</summary>
         Public Sub AddNewFormTemplate(TemplateName As String)
-            If TemplateName = "" Then
-                TemplateName = "Neue Vorlage"
-                Dim Counter As Integer = 1
-                While GetAllFormTemplateNames.Contains(TemplateName)
-                    Counter += 1
-                    TemplateName = "Neue Vorlage " & Counter
-                End While
-            End If
+            If TemplateName = "" Then TemplateName = Str.GetFreeName("Neue Vorlage", Function(Candidate) GetAllFormTemplateNames.Contains(Candidate))
             FormTemplateName = TemplateName
             For Each Item In FormItems
                 Item.BelongsToFormTemplate = True

@@ -43,7 +43,8 @@ Namespace Database
         End Function
         ''' <summary>An issued, unexpired licence that names the application.</summary>
         Public Function IsValid(Application As String) As Boolean
-            Return (GetLicenceType() = LicenceType.FullVersionLicence OrElse GetLicenceType() = LicenceType.TimeLimitedLicence) AndAlso
+            Dim Type As LicenceType = GetLicenceType()
+            Return (Type = LicenceType.FullVersionLicence OrElse Type = LicenceType.TimeLimitedLicence) AndAlso
                 ApplicationName.Split(","c).Select(Function(x) x.Trim).Contains(Application)
         End Function
         Public Function IsLicenceRemoveable() As Boolean

@@ -106,7 +106,8 @@ Namespace Database
         End Function
         Public Function GetViewLevel() As User.ViewLevelEnum
             If NodeType = NodeTypeEnum.User Then Return User.ViewLevel
-            If GetDocumentOrLinkedDocument() IsNot Nothing Then Return GetDocumentOrLinkedDocument.ViewLevel
+            Dim Doc As Document = GetDocumentOrLinkedDocument()
+            If Doc IsNot Nothing Then Return Doc.ViewLevel
             Return User.ViewLevelEnum.Official
         End Function
         Public Function GetBindedTreeViewNode() As TreeNode
@@ -195,13 +196,7 @@ Namespace Database
                     NewNode.Document.Name = "Neues Dokument"
                     If GetDocumentOrLinkedDocument() IsNot Nothing Then NewNode.Document.ViewLevel = GetDocumentOrLinkedDocument.ViewLevel
                 Case NodeTypeEnum.User
-                    Dim Name As String = "Neuer Benutzer"
-                    Dim Counter As Integer = 1
-                    While User.GetAllUsers.Exists(Function(x) x.Name.ToLower = Name.ToLower)
-                        Counter += 1
-                        Name = "Neuer Benutzer " & Counter
-                    End While
-                    NewNode.User.Name = Name
+                    NewNode.User.Name = Str.GetFreeName("Neuer Benutzer", Function(Candidate) User.GetAllUsers.Exists(Function(x) x.Name.ToLower = Candidate.ToLower))
             End Select
             Nodes.Add(NewNode)
             NewNode.ShowInTreeView(TreeView)
@@ -255,13 +250,16 @@ Namespace Database
             MovedNode.ShowInTreeView(TreeView)
         End Sub
         Public Sub Open()
-            If GetDocumentOrLinkedDocument() IsNot Nothing AndAlso GetDocumentOrLinkedDocument.IsOpenable Then GetDocumentOrLinkedDocument.Open()
+            Dim Doc As Document = GetDocumentOrLinkedDocument()
+            If Doc IsNot Nothing AndAlso Doc.IsOpenable Then Doc.Open()
         End Sub
         Public Sub Print()
-            If GetDocumentOrLinkedDocument() IsNot Nothing AndAlso GetDocumentOrLinkedDocument.IsPrintable Then GetDocumentOrLinkedDocument.File.GetJungestFileVersion.Print()
+            Dim Doc As Document = GetDocumentOrLinkedDocument()
+            If Doc IsNot Nothing AndAlso Doc.IsPrintable Then Doc.File.GetJungestFileVersion.Print()
         End Sub
         Public Sub Export()
-            If GetDocumentOrLinkedDocument() IsNot Nothing AndAlso GetDocumentOrLinkedDocument.IsSaveable Then GetDocumentOrLinkedDocument.File.GetJungestFileVersion.Export()
+            Dim Doc As Document = GetDocumentOrLinkedDocument()
+            If Doc IsNot Nothing AndAlso Doc.IsSaveable Then Doc.File.GetJungestFileVersion.Export()
         End Sub
 #End Region
 

@@ -45,10 +45,12 @@ Namespace Database
         End Function
 
         Public Shared Function HasCurrentUserPermissionToAccessLevel(Level As AccessLevelEnum) As Boolean
-            Return GetCurrentUser() IsNot Nothing AndAlso GetCurrentUser.AccessLevel <= Level
+            Dim CurrentUser As User = GetCurrentUser()
+            Return CurrentUser IsNot Nothing AndAlso CurrentUser.AccessLevel <= Level
         End Function
         Public Shared Function HasCurrentUserPermissionToViewLevel(Level As ViewLevelEnum) As Boolean
-            Return GetCurrentUser() IsNot Nothing AndAlso GetCurrentUser.ViewLevel <= Level
+            Dim CurrentUser As User = GetCurrentUser()
+            Return CurrentUser IsNot Nothing AndAlso CurrentUser.ViewLevel <= Level
         End Function
         Public Shared Function GetAccessLevelClearText(Level As AccessLevelEnum) As String
             Return {"Administrator", "Verwalter", "Betrachter"}(Level)
