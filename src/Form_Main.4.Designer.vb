@@ -349,7 +349,7 @@ Partial Class Form_Main
     '
     'OpenFileDialog_AddFileVersion
     '
-    Me.OpenFileDialog_AddFileVersion.DefaultExt = "Alle Dateien|*.*"
+    Me.OpenFileDialog_AddFileVersion.DefaultExt = ""
     Me.OpenFileDialog_AddFileVersion.Filter = "Alle Dateien|*.*"
     '
     'ImageList_LoginUserToolBar
@@ -377,7 +377,7 @@ Partial Class Form_Main
     '
     'OpenFileDialog_ImportDocumentNode
     '
-    Me.OpenFileDialog_ImportDocumentNode.DefaultExt = "Doc-Manager ZIP-Dateien|*.zip"
+    Me.OpenFileDialog_ImportDocumentNode.DefaultExt = "zip"
     Me.OpenFileDialog_ImportDocumentNode.Filter = "Doc-Manager ZIP-Dateien|*.zip"
     '
     'SaveFileDialog_ExportDocumentNode
@@ -387,7 +387,7 @@ Partial Class Form_Main
     '
     'OpenFileDialog_ImportDatabaseMatrix
     '
-    Me.OpenFileDialog_ImportDatabaseMatrix.DefaultExt = "Excel-Datei|*.xls;*.xlsx"
+    Me.OpenFileDialog_ImportDatabaseMatrix.DefaultExt = "xlsx"
     Me.OpenFileDialog_ImportDatabaseMatrix.Filter = "Excel-Datei|*.xls;*.xlsx"
     '
     'SaveFileDialog_ExportExcelMatrix

@@ -119,9 +119,10 @@ Partial Public Class Form_Main
 
         Dim EvaluationString As String = ToolStripTextBox_TreeViewDocumentsSearch.Text & " - " & ToolStripComboBox_TreeViewDocumentsFilter.Text & " - " & ToolStripDropDownButton_TreeViewDocumentsSearchFilter.Tag
         Static LastEvaluationString As String = ""
-        ' Scores are only recomputed when the search text, the filter or the mode tag changes.
-        ' Otherwise the stored order is reused and only the tree is rebuilt.
-        If LastEvaluationString <> EvaluationString Then
+        ' Scores are only recomputed when the search text, the filter or the mode tag changes, or
+        ' the tree holds other documents and links than the stored list. Otherwise the stored
+        ' order is reused and only the tree is rebuilt.
+        If LastEvaluationString <> EvaluationString OrElse Not New HashSet(Of Database.Node)(TokenNodes).SetEquals(LastTokenNodes.Select(Function(x) x.Node)) Then
 
             LastEvaluationString = EvaluationString
 
@@ -375,7 +376,7 @@ Partial Public Class Form_Main
                                 SearchResult.Credits += If(ValueDate <> Nothing AndAlso ValueDate.ToString("yyyy-MM-dd") = SearchDate.ToString("yyyy-MM-dd"), 1, 0)
                                 ' A match down to the minute adds 3 on top of the 1 for the same
                                 ' day, 4 in all.
-                                SearchResult.Credits += If(ValueDate <> Nothing AndAlso ValueDate.ToString("yyyy-MM-dd hh:mm") = SearchDate.ToString("yyyy-MM-dd hh:mm"), 3, 0)
+                                SearchResult.Credits += If(ValueDate <> Nothing AndAlso ValueDate.ToString("yyyy-MM-dd HH:mm") = SearchDate.ToString("yyyy-MM-dd HH:mm"), 3, 0)
 
                             Case Is = "LessThan"
 
@@ -390,10 +391,10 @@ Partial Public Class Form_Main
                         End Select
 
                         'content
-                        If ContentString.ToLower.Contains(ValueDate.ToString("yyyy-MM-dd")) Then
+                        If ContentString.ToLower.Contains(SearchDate.ToString("yyyy-MM-dd")) Then
                             SearchResult.Credits += 9
                         End If
-                        If ContentString.ToLower.Contains(ValueDate.ToString("dd.MM.yyyy")) Then
+                        If ContentString.ToLower.Contains(SearchDate.ToString("dd.MM.yyyy")) Then
                             SearchResult.Credits += 9
                         End If
 
@@ -578,11 +579,13 @@ Partial Public Class Form_Main
             'Append TreeNode
             If SearchResult.Node.GetNodeType = Database.Node.NodeTypeEnum.Link Then
                 ' Links go back under the tree node of the document they point to, not at the top
-                ' level.
+                ' level; a link without a target document goes to the top level.
                 Dim RelatedDocument As Database.Document = SearchResult.Node.GetDocumentOrLinkedDocument
                 If RelatedDocument IsNot Nothing Then
                     'Hinzufügen 
                     RelatedDocument.GetRelatedNode.GetBindedTreeViewNode.Nodes.Add(TreeNode)
+                Else
+                    TreeView_Documents.Nodes.Add(TreeNode)
                 End If
             Else
                 TreeView_Documents.Nodes.Add(TreeNode)

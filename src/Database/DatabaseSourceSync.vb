@@ -523,11 +523,13 @@ Namespace Database
                                         ElseIf Extension = ".jpg" Or Extension = ".jpeg" Or Extension = ".png" Or Extension = ".bmp" Or Extension = ".gif" Then
                                             Dim ImagePdfDocument As New Spire.Pdf.PdfDocument()
                                             Dim ImagePage As Spire.Pdf.PdfPageBase = ImagePdfDocument.Pages.Add()
-                                            Dim PreviewImage As Spire.Pdf.Graphics.PdfImage = Spire.Pdf.Graphics.PdfImage.FromImage(System.Drawing.Image.FromFile(TempFilePath))
+                                            Dim SourceImage As System.Drawing.Image = System.Drawing.Image.FromFile(TempFilePath)
+                                            Dim PreviewImage As Spire.Pdf.Graphics.PdfImage = Spire.Pdf.Graphics.PdfImage.FromImage(SourceImage)
                                             ImagePage.Canvas.DrawImage(PreviewImage, New RectangleF(0, 0, ImagePage.Size.Width, ImagePage.Size.Width / PreviewImage.Width * PreviewImage.Height))
                                             ImagePdfDocument.SaveToFile(TempPdfPath)
                                             ImagePdfDocument.Close()
                                             ImagePdfDocument.Dispose()
+                                            SourceImage.Dispose()
                                         ElseIf Extension = ".pdf" Then
                                             CopyDocFile(TempFilePath, TempPdfPath)
                                         Else
@@ -611,7 +613,7 @@ Namespace Database
                                         End Try
                                     Next
                                     Proportion = 0.5
-                                    Dim OfflineDocs As List(Of String) = Directory.GetFiles(GetCurrentOfflinePath).ToList
+                                    Dim OfflineDocs As List(Of String) = If(Directory.Exists(GetCurrentOfflinePath), Directory.GetFiles(GetCurrentOfflinePath).ToList, New List(Of String))
                                     For Each OfflineDocument In OfflineDocs
                                         Try
                                             Dim DocName As String = Path.GetFileName(OfflineDocument)
@@ -1013,8 +1015,8 @@ Namespace Database
             Dim TargetDocumentPath As String = TemporaryDirectory & TempFileName
             Static LastTempOpen As DateTime
             Try
-                ' Aufräumen
-                If Now.Subtract(LastTempOpen).TotalSeconds > 10 Then TryToClearTempDirectory()
+                ' Aufräumen nur im Fenster-Thread (STA): die Hintergrund-Threads würden Dateien löschen, die gerade bearbeitet oder exportiert werden
+                If Now.Subtract(LastTempOpen).TotalSeconds > 10 AndAlso Threading.Thread.CurrentThread.GetApartmentState = Threading.ApartmentState.STA Then TryToClearTempDirectory()
                 LastTempOpen = Now
             Catch ex As Exception
 
@@ -1353,7 +1355,8 @@ CheckIdsAgain:
                         Document.Id = NewId
                         Dim NewDocPath As String = GetPathOfFileVersion(doc)
                         Document.Id = ID
-                        File.SetAttributes(DocPath, FileAttributes.Normal)
+                        If File.Exists(NewDocPath) = False Then Continue For
+                        File.SetAttributes(NewDocPath, FileAttributes.Normal)
                         CopyDocFile(NewDocPath, DocPath)
                         File.Delete(NewDocPath)
                     Next

@@ -74,6 +74,11 @@ Public Class DatabaseSourceTests
         Program.Ui(Sub() Program.MainForm.CheckBox_DatabaseSourceEncryptDocuments.Checked = False)
         Program.WaitFor(Function() IO.File.ReadAllText(VersionFile).StartsWith("PK"), 120)
         Program.Ui(Sub() DatabaseSourceSync.SetOfflineDirectoryPath(""))
+        ' Without an offline folder as well, twice, so the second change shows that the sync goes on.
+        Program.Ui(Sub() Program.MainForm.CheckBox_DatabaseSourceEncryptDocuments.Checked = True)
+        Program.WaitFor(Function() IO.File.ReadAllText(VersionFile).StartsWith(Marker), 120)
+        Program.Ui(Sub() Program.MainForm.CheckBox_DatabaseSourceEncryptDocuments.Checked = False)
+        Program.WaitFor(Function() IO.File.ReadAllText(VersionFile).StartsWith("PK"), 120)
     End Sub
 
     <Fact>

@@ -79,6 +79,24 @@ Public Class FileVersionTests
     End Sub
 
     <Fact>
+    Public Sub ACopyBeingEditedInTheTemporaryFolderOutlastsTheSyncMakingPreviews()
+        Dim Folder As String = Program.NewDatabaseLoggedIn()
+        Dim Doc As Document = AddWithVersion("Plan", TestFiles.Docx(Program.NewFolder() & "Plan.docx", "Text"))
+        Dim Preview As String = Folder & Doc.Id & ".1.docx.preview.dat"
+        Program.WaitFor(Function() IO.File.Exists(Preview), 120)
+        Program.WaitSaved(Folder)
+        ' The copy that editing hands to the user's program; more than 10 s later the sync makes a preview again.
+        Dim Copy As String = Program.Ui(Function() DatabaseSourceSync.CopyFileVersionToTempPathAndReturnPath(Doc.File.GetJungestFileVersion))
+        Threading.Thread.Sleep(11000)
+        Program.Ui(Sub()
+                       IO.File.Delete(Preview)
+                       Doc.Name = "Plan geändert"
+                   End Sub)
+        Program.WaitFor(Function() IO.File.Exists(Preview), 120)
+        Assert.True(IO.File.Exists(Copy))
+    End Sub
+
+    <Fact>
     Public Sub AVersionWhoseFileIsMissingCannotBeOpened()
         Dim Folder As String = Program.NewDatabaseLoggedIn()
         Dim Doc As Document = AddWithVersion("Notiz", TestFiles.Docx(Program.NewFolder() & "Notiz.docx", "Text"))

@@ -59,6 +59,24 @@ Public Class SearchTests
     End Sub
 
     <Fact>
+    Public Sub ADateInTheFileTextCountsAndADocumentAddedDuringTheSearchIsShown()
+        Program.NewDatabaseLoggedIn()
+        Dim Source As String = Program.NewFolder()
+        Dim Report As Document = Program.AddDocument("Bericht").Document
+        Dim Plan As Document = Program.AddDocument("Plan 2026").Document
+        Program.Ui(Sub()
+                       Report.File.AddNewFileVersion(TestFiles.Docx(Source & "Bericht.docx", "Prüfung am 15.12.2026"))
+                       Plan.File.AddNewFileVersion(TestFiles.Docx(Source & "Plan.docx", "Entwurf"))
+                   End Sub)
+        Program.WaitFor(Function() Report.File.GetSearchContent.Contains("15.12.2026") AndAlso Plan.File.GetSearchContent.Contains("Entwurf"), 120)
+        Assert.Equal("Bericht", TopAfterSearch("15.12.2026"))
+        Program.AddDocument("Neu")
+        Program.Ui(Sub() Program.MainForm.RefreshView(True))
+        Assert.Contains("Neu", Program.Ui(Function() Program.MainForm.TreeView_Documents.Nodes.Cast(Of TreeNode).Select(Function(x) x.Tag.ToString).ToArray))
+        Program.Ui(Sub() Program.MainForm.ToolStripButton_TreeViewDocumentsSearchAndFilterClear.PerformClick())
+    End Sub
+
+    <Fact>
     Public Sub TypingErrorsLowerTheSimilarityStepByStep()
         Assert.Equal(1.0, SearchEngine.TextComparator("Pumpe", "pumpe"))
         Assert.Equal(0.8, SearchEngine.TextComparator("Pumpe", "Pumpo"), 6)
