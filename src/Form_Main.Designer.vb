@@ -2178,9 +2178,9 @@ Partial Class Form_Main
         TreeNode35.Name = "Knoten1"
         TreeNode35.Text = "Knoten1"
         Me.TreeView_Users.Nodes.AddRange(New System.Windows.Forms.TreeNode() {TreeNode33, TreeNode35})
-        InitializeComponentPart2()
-        InitializeComponentPart3()
-        InitializeComponentPart4()
+        InitializeComponentContentPages()
+        InitializeComponentUserPreviewAndInfoPages()
+        InitializeComponentLicenceManagerAndDialogs()
     End Sub
 
 End Class

@@ -66,7 +66,7 @@ Partial Public Class Form_Main
     End Sub
 
     ' =================================================================================================
-    ' Move up and down by one; a double click moves by ten (Form_Main.7.vb) and is not counted again
+    ' Move up and down by one; a double click moves by ten (Form_Main.DocumentTree.vb) and is not counted again
     ' =================================================================================================
     Private Sub ToolStripButton_TreeView_Any_MoveUpDown_Click(sender As ToolStripButton, e As EventArgs) Handles ToolStripButton_TreeViewDocumentsMoveUp.Click, ToolStripButton_TreeViewDocumentsMoveDown.Click, ToolStripButton_TreeViewUsersMoveUp.Click, ToolStripButton_TreeViewUsersMoveDown.Click
         If ToolStripButton_UpDown_WasDoubleClicked Then

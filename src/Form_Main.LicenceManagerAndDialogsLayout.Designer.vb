@@ -5,7 +5,7 @@ Partial Class Form_Main
   'Das Bearbeiten ist mit dem Windows Form-Designer möglich.
   'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
   <System.Diagnostics.DebuggerStepThrough()> _
-  Private Sub InitializeComponentPart4()
+  Private Sub InitializeComponentLicenceManagerAndDialogs()
     Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Form_Main))
     Me.GroupBox_LicenceManagerLicenceWriter.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
     Me.GroupBox_LicenceManagerLicenceWriter.Controls.Add(Me.TextBox_LicenceWriterInfo)
