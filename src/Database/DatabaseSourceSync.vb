@@ -29,8 +29,8 @@ Namespace Database
         Private _ExportCloudPath As String = ""
         Private _NewExportCloudPath As String = ""
         Private DatabaseEncryptionHasChanged As Boolean = False
-        Private Thread As New System.Threading.Thread(AddressOf RefreshDatabaseThreadRoutine)
-        Public SyncLockUndoThreadIsRunning As New Object
+        Private SyncThread As New System.Threading.Thread(AddressOf RefreshDatabaseThreadRoutine)
+        Public SyncPassLock As New Object
         Public TemporaryDirectory As String = Path.GetTempPath() & "Doc-Manager" & Path.DirectorySeparatorChar
 
         Public Function GetCurrentCloudPath() As String
@@ -156,28 +156,28 @@ Namespace Database
             SetNextOfflinePath(My.Settings.DatabaseSourceOfflineDirectoryPath)
             SetNextExportPath(My.Settings.DatabaseSourceExportDirectoryPath)
             SetNextExportCloudPath(My.Settings.DatabaseSourceExportCloudDirectoryPath)
-            Thread.IsBackground = True
-            Thread.Priority = Threading.ThreadPriority.BelowNormal
-            Thread.Start(Form_Main)
+            SyncThread.IsBackground = True
+            SyncThread.Priority = Threading.ThreadPriority.BelowNormal
+            SyncThread.Start(Form_Main)
         End Sub
 
         Public Sub KillDatabaseBackgroundWorker()
-            Thread.Abort()
+            SyncThread.Abort()
         End Sub
 
         Public Sub RefreshDatabaseThreadRoutine(Form_Main As Form_Main)
             While True
                 Dim RefreshView As Boolean = False
                 Static LastTimeDatabaseRefreshed As DateTime
-                Static LastTimeDatabaseRefreshed2 As DateTime
+                Static LastTimeDatabaseCompared As DateTime
                 Static PastRootNode As Node = Nothing
                 Form_Main.Invoke(Sub()
                                      If (Now.Subtract(LastTimeDatabaseRefreshed).TotalSeconds > 8) Then
                                          LastTimeDatabaseRefreshed = Now
                                          RefreshView = True
                                      End If
-                                     If Now.Subtract(LastTimeDatabaseRefreshed2).TotalSeconds > 1 Then
-                                         LastTimeDatabaseRefreshed2 = Now
+                                     If Now.Subtract(LastTimeDatabaseCompared).TotalSeconds > 1 Then
+                                         LastTimeDatabaseCompared = Now
                                          If (IsSerializedStringEqual(Node.GetRootNode, PastRootNode) = False) Then
                                              PastRootNode = CopyObject(Node.GetRootNode)
                                              RefreshView = True
@@ -195,7 +195,7 @@ Namespace Database
                 If RefreshView = False Then
                     Threading.Thread.Sleep(10)
                 Else
-                    SyncLock SyncLockUndoThreadIsRunning
+                    SyncLock SyncPassLock
                         Static SyncCounter As ULong = 0
                         SyncCounter += 1
                         Dim IsInitialSync As Boolean = (SyncCounter = 1)
@@ -265,20 +265,20 @@ Namespace Database
                         Static PastDatabase As Node = Nothing
                         Static PastUnsavedDatabase As Node = Nothing
                         Dim LastUnsavedDatabase As Node = PastUnsavedDatabase
-                        Dim DatabaseHasNotChangedOrIsInitialInstance As Boolean = Not NewDatabaseLoaded And Not IsSerializedStringEqual(PastDatabase, ThisNewDatabase)
-                        If DatabaseHasNotChangedOrIsInitialInstance <> False Then
+                        Dim StoredDatabaseChangedOrIsInitial As Boolean = Not NewDatabaseLoaded And Not IsSerializedStringEqual(PastDatabase, ThisNewDatabase)
+                        If StoredDatabaseChangedOrIsInitial <> False Then
                             PastDatabase = CopyObject(ThisNewDatabase)
                             PastUnsavedDatabase = CopyObject(ThisNewDatabase)
                         End If
-                        Dim TheDatabaseHasBeenEditedByTheUserAndNotChangedViaOutsideCloud As Boolean = DatabaseHasNotChangedOrIsInitialInstance = False AndAlso Not IsSerializedStringEqual(PastUnsavedDatabase, CopyOfThisNewDatabase)
-                        If TheDatabaseHasBeenEditedByTheUserAndNotChangedViaOutsideCloud And DatabaseHasNotChangedOrIsInitialInstance = False And CopyOfThisNewDatabase IsNot Nothing Then
+                        Dim TheDatabaseHasBeenEditedByTheUserAndNotChangedViaOutsideCloud As Boolean = StoredDatabaseChangedOrIsInitial = False AndAlso Not IsSerializedStringEqual(PastUnsavedDatabase, CopyOfThisNewDatabase)
+                        If TheDatabaseHasBeenEditedByTheUserAndNotChangedViaOutsideCloud And StoredDatabaseChangedOrIsInitial = False And CopyOfThisNewDatabase IsNot Nothing Then
                             ' Wenn Datenbank manuell geändert, Änderungen übernehmen und sichern
                             PastUnsavedDatabase = CopyObject(CopyOfThisNewDatabase)
                             PastDatabase = CopyObject(CopyOfThisNewDatabase)
                         End If
                         Form_Main.ShowMessageStausBar(0, "🗘②", If(IsInitialSync = False, 0.1, 0))
                         ' Wenn neuer und geändeter Datenbankinhalt angefordert (INITIALER INSTANZ), von ausserhalb oder vom Benutzer geändert
-                        If DatabaseHasNotChangedOrIsInitialInstance <> False Then
+                        If StoredDatabaseChangedOrIsInitial <> False Then
                             Form_Main.ShowMessageStausBar(0.5, "Datenbank laden ...", 0)
                             Form_Main.Invoke(Sub() Node.SetNewDatabase(CopyObject(ThisNewDatabase)))
                             Form_Main.Invoke(Sub() Form_Main.RefreshView(True))
@@ -287,7 +287,7 @@ Namespace Database
                         End If
                         Form_Main.ShowMessageStausBar(0, "🗘③", If(IsInitialSync = False, 0.1, 0))
                         ' Wenn neuer aber unveränderter Datenbankinhalt angefordert WENN ODER ES KEINE NEUEN DATEN GIBT (initial, kein Speichern notwendig)
-                        If TheDatabaseHasBeenEditedByTheUserAndNotChangedViaOutsideCloud Or DatabaseHasNotChangedOrIsInitialInstance Or NewDatabaseLoaded Then
+                        If TheDatabaseHasBeenEditedByTheUserAndNotChangedViaOutsideCloud Or StoredDatabaseChangedOrIsInitial Or NewDatabaseLoaded Then
                             Static HashDatabase As String = ""
                             Form_Main.Invoke(Sub()
                                                  Dim Hash As New StringWriter
@@ -320,22 +320,22 @@ Namespace Database
                             End If
                             Form_Main.Invoke(Sub() Form_Main.HitAnalytics(True))
                         End If
-                        Dim ThisLastAllPaths As String = _CloudPath & _OfflinePath & _ExportPath & _ExportCloudPath
-                        Static LastAllPaths As String = ThisLastAllPaths
-                        Dim PathsAreAllChanged As Boolean = (LastAllPaths <> ThisLastAllPaths)
-                        LastAllPaths = ThisLastAllPaths
-                        If DatabaseHasNotChangedOrIsInitialInstance Or TheDatabaseHasBeenEditedByTheUserAndNotChangedViaOutsideCloud Or PathsAreAllChanged Then
+                        Dim CurrentAllPaths As String = _CloudPath & _OfflinePath & _ExportPath & _ExportCloudPath
+                        Static LastAllPaths As String = CurrentAllPaths
+                        Dim AnyPathChanged As Boolean = (LastAllPaths <> CurrentAllPaths)
+                        LastAllPaths = CurrentAllPaths
+                        If StoredDatabaseChangedOrIsInitial Or TheDatabaseHasBeenEditedByTheUserAndNotChangedViaOutsideCloud Or AnyPathChanged Then
                             Form_Main.ShowMessageStausBar(0, "🗘④", If(IsInitialSync = False, 0.1, 0))
                             Dim ChangedFileVersions As New List(Of Dictionary(Of String, String))
                             Form_Main.Invoke(Sub()
                                                  For Each ThisFileVersion In FileVersion.GetAllFileVersionItems
                                                      If ThisFileVersion.GetFooterString <> ThisFileVersion.CurrentFooter Then
                                                          ThisFileVersion.CurrentFooter = ThisFileVersion.GetFooterString
-                                                         Dim this As New Dictionary(Of String, String)
-                                                         ChangedFileVersions.Add(this)
-                                                         this.Add("Path", GetPathOfFileVersion(ThisFileVersion))
-                                                         this.Add("FileExtension", ThisFileVersion.FileExtension)
-                                                         this.Add("FooterText", If(ThisFileVersion.FooterEnabled, ThisFileVersion.GetFooterString, ""))
+                                                         Dim FooterJob As New Dictionary(Of String, String)
+                                                         ChangedFileVersions.Add(FooterJob)
+                                                         FooterJob.Add("Path", GetPathOfFileVersion(ThisFileVersion))
+                                                         FooterJob.Add("FileExtension", ThisFileVersion.FileExtension)
+                                                         FooterJob.Add("FooterText", If(ThisFileVersion.FooterEnabled, ThisFileVersion.GetFooterString, ""))
                                                      End If
                                                  Next
                                              End Sub)
@@ -603,10 +603,10 @@ Namespace Database
                                         If DocName.Contains(".dat") = False Then Continue For
                                         If DocName.Contains("~") Then Continue For
                                         Try
-                                            Dim Filepath = DocToEncrypt.IndexOf(DocumentVersion) / DocToEncrypt.Count
-                                            Form_Main.ShowMessageStausBar(Filepath, "Verschlüsselung: Datei " & Str.Quotes(DocName) & " ver- oder entschlüsseln ...", 0)
+                                            Dim Progress = DocToEncrypt.IndexOf(DocumentVersion) / DocToEncrypt.Count
+                                            Form_Main.ShowMessageStausBar(Progress, "Verschlüsselung: Datei " & Str.Quotes(DocName) & " ver- oder entschlüsseln ...", 0)
                                             CopyDocFile(DocumentVersion, DocumentVersion)
-                                            Form_Main.ShowMessageStausBar(Filepath, "Verschlüsselung: Datei " & Str.Quotes(DocName) & " ver- oder entschlüsseln ... Ok", Proportion)
+                                            Form_Main.ShowMessageStausBar(Progress, "Verschlüsselung: Datei " & Str.Quotes(DocName) & " ver- oder entschlüsseln ... Ok", Proportion)
                                             Proportion *= 0.8
                                         Catch ex As Exception
                                             Form_Main.ShowMessageStausBar(1, "Verschlüsselung: Fehler!", 2)
@@ -617,11 +617,11 @@ Namespace Database
                                     For Each OfflineDocument In OfflineDocs
                                         Try
                                             Dim DocName As String = Path.GetFileName(OfflineDocument)
-                                            Dim Filepath = OfflineDocs.IndexOf(OfflineDocument) / OfflineDocs.Count
-                                            Form_Main.ShowMessageStausBar(Filepath, "Offlineverzeichnis leeren: Datei " & Str.Quotes(DocName) & " löschen ...", Proportion / 2)
+                                            Dim Progress = OfflineDocs.IndexOf(OfflineDocument) / OfflineDocs.Count
+                                            Form_Main.ShowMessageStausBar(Progress, "Offlineverzeichnis leeren: Datei " & Str.Quotes(DocName) & " löschen ...", Proportion / 2)
                                             File.SetAttributes(GetCurrentOfflinePath & DocName, FileAttributes.Normal)
                                             File.Delete(GetCurrentOfflinePath & DocName)
-                                            Form_Main.ShowMessageStausBar(Filepath, "Offlineverzeichnis leeren: Datei " & Str.Quotes(DocName) & " löschen ... Ok", Proportion / 2)
+                                            Form_Main.ShowMessageStausBar(Progress, "Offlineverzeichnis leeren: Datei " & Str.Quotes(DocName) & " löschen ... Ok", Proportion / 2)
                                             Proportion *= 0.8
                                         Catch ex As Exception
                                             Form_Main.ShowMessageStausBar(1, "Offlineverzeichnis leeren: Fehler!", 2)
@@ -685,15 +685,15 @@ Namespace Database
                                 Dim PathsExportCloudWithTargetPath As List(Of KeyValuePair(Of String, String)) =
                                     FileVersions.Select(Function(x) New KeyValuePair(Of String, String)(GetPathOfFileVersion(x), Path.Combine(GetCurrentExportCloudPath(), GetExportFileNameOfFileVersion(x)))).ToList
                                 Dim Proportion As Double = 0.5
-                                For Each PathsEmp In PathsExportCloudWithTargetPath
-                                    Dim SourceFilepath As String = PathsEmp.Key
-                                    Dim TargetFilepath As String = PathsEmp.Value
-                                    Dim FactorWasExported As Double = PathsExportCloudWithTargetPath.IndexOf(PathsEmp) / PathsExportCloudWithTargetPath.Count
+                                For Each SourceAndTarget In PathsExportCloudWithTargetPath
+                                    Dim SourceFilepath As String = SourceAndTarget.Key
+                                    Dim TargetFilepath As String = SourceAndTarget.Value
+                                    Dim FactorWasExported As Double = PathsExportCloudWithTargetPath.IndexOf(SourceAndTarget) / PathsExportCloudWithTargetPath.Count
                                     Try
                                         If File.Exists(SourceFilepath) AndAlso File.Exists(TargetFilepath) AndAlso File.GetLastWriteTimeUtc(SourceFilepath) <> File.GetLastWriteTimeUtc(TargetFilepath) Then
                                             Dim TargetArchivezFilepath As String = Path.Combine(GetCurrentExportCloudPath(), ArchiveName, File.GetLastWriteTime(TargetFilepath).ToString("yyyy-MM-dd HH-mm-ss") & " " & Path.GetFileName(TargetFilepath))
                                             Directory.CreateDirectory(Path.GetDirectoryName(TargetArchivezFilepath))
-                                            Form_Main.ShowMessageStausBar(FactorWasExported, "Cloudverzeichnis archivieren: Datei " & Str.Quotes(Path.GetFileName(PathsEmp.Value)) & " in Archiv verschieben ...", Proportion / 2)
+                                            Form_Main.ShowMessageStausBar(FactorWasExported, "Cloudverzeichnis archivieren: Datei " & Str.Quotes(Path.GetFileName(SourceAndTarget.Value)) & " in Archiv verschieben ...", Proportion / 2)
                                             ' Move
                                             If File.Exists(TargetArchivezFilepath) Then File.Delete(TargetArchivezFilepath)
                                             If File.Exists(TargetArchivezFilepath) = False Then
@@ -701,16 +701,16 @@ Namespace Database
                                                 File.Delete(TargetFilepath)
                                             End If
 
-                                            Form_Main.ShowMessageStausBar(FactorWasExported, "Cloudverzeichnis archivieren: Datei " & Str.Quotes(Path.GetFileName(PathsEmp.Value)) & " in Archiv verschieben ... Ok", Proportion / 2)
+                                            Form_Main.ShowMessageStausBar(FactorWasExported, "Cloudverzeichnis archivieren: Datei " & Str.Quotes(Path.GetFileName(SourceAndTarget.Value)) & " in Archiv verschieben ... Ok", Proportion / 2)
                                         End If
                                     Catch ex As Exception
                                         Form_Main.ShowMessageStausBar(1, "Cloudverzeichnis archivieren: Fehler!", 2)
                                     End Try
                                     Try
                                         If File.Exists(SourceFilepath) AndAlso Not File.Exists(TargetFilepath) Then
-                                            Form_Main.ShowMessageStausBar(FactorWasExported, "Cloudverzeichnis aktualisieren: Datei " & Str.Quotes(Path.GetFileName(PathsEmp.Value)) & " kopieren ...", Proportion / 2)
+                                            Form_Main.ShowMessageStausBar(FactorWasExported, "Cloudverzeichnis aktualisieren: Datei " & Str.Quotes(Path.GetFileName(SourceAndTarget.Value)) & " kopieren ...", Proportion / 2)
                                             CopyDocFile(SourceFilepath, TargetFilepath)
-                                            Form_Main.ShowMessageStausBar(FactorWasExported, "Cloudverzeichnis aktualisieren: Datei " & Str.Quotes(Path.GetFileName(PathsEmp.Value)) & " kopieren ... Ok", Proportion / 2)
+                                            Form_Main.ShowMessageStausBar(FactorWasExported, "Cloudverzeichnis aktualisieren: Datei " & Str.Quotes(Path.GetFileName(SourceAndTarget.Value)) & " kopieren ... Ok", Proportion / 2)
                                             Proportion *= 0.8
                                         End If
                                     Catch ex As Exception
@@ -1323,25 +1323,25 @@ CheckIdsAgain:
             Return True
         End Function
         Public Function ChangeIdFromTo(Document As Document, NewId As String)
-            Dim ID As String = Document.Id
+            Dim OldId As String = Document.Id
             Try
-                For Each doc In Document.File.FileVersions
-                    If doc.FileExist(False) = False Then Continue For
-                    Dim DocPath As String = GetPathOfFileVersion(doc)
+                For Each Version In Document.File.FileVersions
+                    If Version.FileExist(False) = False Then Continue For
+                    Dim DocPath As String = GetPathOfFileVersion(Version)
                     Document.Id = NewId
-                    Dim NewDocPath As String = GetPathOfFileVersion(doc)
-                    Document.Id = ID
+                    Dim NewDocPath As String = GetPathOfFileVersion(Version)
+                    Document.Id = OldId
                     File.SetAttributes(DocPath, FileAttributes.Normal)
                     CopyDocFile(DocPath, NewDocPath)
                     File.Delete(DocPath)
                     CopyDocFile(DocPath.Replace(".dat", ".preview.dat"), NewDocPath.Replace(".dat", ".preview.dat"))
                     File.Delete(DocPath.Replace(".dat", ".preview.dat"))
                     Try
-                        File.Delete(GetPathOfFileVersion(doc).Replace(".dat", ".preview.dat"))
+                        File.Delete(GetPathOfFileVersion(Version).Replace(".dat", ".preview.dat"))
                     Catch ex As Exception
                     End Try
                     Try
-                        File.Delete(GetPathOfFileVersion(doc).Replace(".dat", ".search.dat"))
+                        File.Delete(GetPathOfFileVersion(Version).Replace(".dat", ".search.dat"))
                     Catch ex As Exception
                     End Try
                 Next
@@ -1350,11 +1350,11 @@ CheckIdsAgain:
                 MessageBox.Show("Fehler beim Umbenennen der Datei:" & vbNewLine & vbNewLine & ex.Message,
                    "Fehler beim Umbenennen!", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Try
-                    For Each doc In Document.File.FileVersions
-                        Dim DocPath As String = GetPathOfFileVersion(doc)
+                    For Each Version In Document.File.FileVersions
+                        Dim DocPath As String = GetPathOfFileVersion(Version)
                         Document.Id = NewId
-                        Dim NewDocPath As String = GetPathOfFileVersion(doc)
-                        Document.Id = ID
+                        Dim NewDocPath As String = GetPathOfFileVersion(Version)
+                        Document.Id = OldId
                         If File.Exists(NewDocPath) = False Then Continue For
                         File.SetAttributes(NewDocPath, FileAttributes.Normal)
                         CopyDocFile(NewDocPath, DocPath)
@@ -1368,18 +1368,18 @@ CheckIdsAgain:
 
         Public Sub TryToClearTempDirectory()
             Try
-                For Each StandardFile In Directory.GetFiles(TemporaryDirectory)
+                For Each TempFile In Directory.GetFiles(TemporaryDirectory)
                     ' Suchindex nicht löschen
-                    If StandardFile.Contains(".search") Then Continue For
+                    If TempFile.Contains(".search") Then Continue For
                     Try
-                        File.SetAttributes(StandardFile, FileAttributes.Normal)
-                        File.Delete(StandardFile)
+                        File.SetAttributes(TempFile, FileAttributes.Normal)
+                        File.Delete(TempFile)
                     Catch ex As Exception
                     End Try
                 Next
-                For Each StandardDirectory In Directory.GetDirectories(TemporaryDirectory)
+                For Each TempSubDirectory In Directory.GetDirectories(TemporaryDirectory)
                     Try
-                        Directory.Delete(StandardDirectory, True)
+                        Directory.Delete(TempSubDirectory, True)
                     Catch ex As Exception
                     End Try
                 Next
@@ -1603,8 +1603,8 @@ CheckIdsAgain:
         Private Function ClearDirectory(Path As String) As Boolean
             If MessageBox.Show("Sollen alle Dateien im Verzeichnis " & Str.Quotes(Path) & " wirklich unwiderruflich gelöscht werden?", "Ordnerinhalt löschen?", MessageBoxButtons.YesNo, MessageBoxIcon.Error) <> DialogResult.Yes Then Return False
             Try
-                For Each File In Directory.GetFiles(Path)
-                    IO.File.Delete(File)
+                For Each FilePath In Directory.GetFiles(Path)
+                    IO.File.Delete(FilePath)
                 Next
                 Return True
             Catch ex As Exception
