@@ -47,28 +47,28 @@ Partial Public Class Form_Main
 
         Dim UserInDatabase As User = User.GetAllUsers.Find(Function(x) x.Name.ToLower = ComboBox_LoginUserName.Text.ToLower)
 
-        Dim TextBox_Username_logged_in_or_name_in_database As Boolean = User.GetCurrentUser IsNot Nothing
-        Dim TextBox_Password_name_in_database As Boolean = UserInDatabase IsNot Nothing
-        Dim TextBox_Username_with_false_data As Boolean = ComboBox_LoginUserName.Text.Length > 0 And ComboBox_LoginUserName.Items.OfType(Of String).ToList.Find(Function(x) x.ToLower.IndexOf(ComboBox_LoginUserName.Text.ToLower) = 0) Is Nothing
-        Dim TextBox_Password_with_false_data As Boolean = UserInDatabase IsNot Nothing AndAlso ((TextBox_LoginUserPassword.Text.Length >= UserInDatabase.GetPassword.Length AndAlso TextBox_LoginUserPassword.Text <> UserInDatabase.GetPassword) Or UserInDatabase.GetPassword = "")
+        Dim IsUserLoggedIn As Boolean = User.GetCurrentUser IsNot Nothing
+        Dim IsUserNameInDatabase As Boolean = UserInDatabase IsNot Nothing
+        Dim IsUserNameUnknown As Boolean = ComboBox_LoginUserName.Text.Length > 0 And ComboBox_LoginUserName.Items.OfType(Of String).ToList.Find(Function(x) x.ToLower.IndexOf(ComboBox_LoginUserName.Text.ToLower) = 0) Is Nothing
+        Dim IsPasswordWrong As Boolean = UserInDatabase IsNot Nothing AndAlso ((TextBox_LoginUserPassword.Text.Length >= UserInDatabase.GetPassword.Length AndAlso TextBox_LoginUserPassword.Text <> UserInDatabase.GetPassword) Or UserInDatabase.GetPassword = "")
 
         ComboBox_LoginUserName.BackColor = BoxColorDefault
         TextBox_LoginUserPassword.BackColor = BoxColorDefault
 
-        If TextBox_Username_logged_in_or_name_in_database = False Then ComboBox_LoginUserName.BackColor = BoxColorRequire
-        If TextBox_Username_logged_in_or_name_in_database = False And TextBox_Password_name_in_database = True Then TextBox_LoginUserPassword.BackColor = BoxColorRequire
+        If IsUserLoggedIn = False Then ComboBox_LoginUserName.BackColor = BoxColorRequire
+        If IsUserLoggedIn = False And IsUserNameInDatabase = True Then TextBox_LoginUserPassword.BackColor = BoxColorRequire
 
-        If TextBox_Username_logged_in_or_name_in_database = True Or TextBox_Password_name_in_database = True Then ComboBox_LoginUserName.BackColor = BoxColorCorrect
-        If TextBox_Username_logged_in_or_name_in_database = True Then TextBox_LoginUserPassword.BackColor = BoxColorCorrect
+        If IsUserLoggedIn = True Or IsUserNameInDatabase = True Then ComboBox_LoginUserName.BackColor = BoxColorCorrect
+        If IsUserLoggedIn = True Then TextBox_LoginUserPassword.BackColor = BoxColorCorrect
 
-        If TextBox_Username_with_false_data = True Then ComboBox_LoginUserName.BackColor = BoxColorWrong
-        If TextBox_Password_with_false_data = True Then TextBox_LoginUserPassword.BackColor = BoxColorWrong
+        If IsUserNameUnknown = True Then ComboBox_LoginUserName.BackColor = BoxColorWrong
+        If IsPasswordWrong = True Then TextBox_LoginUserPassword.BackColor = BoxColorWrong
 
         If GetCurrentDatabaseRootNode() Is Nothing Then ComboBox_LoginUserName.BackColor = BoxColorDefault
         If GetCurrentDatabaseRootNode() Is Nothing Then TextBox_LoginUserPassword.BackColor = BoxColorDefault
 
         ComboBox_LoginUserName.Enabled = True
-        TextBox_LoginUserPassword.Enabled = TextBox_Password_name_in_database
+        TextBox_LoginUserPassword.Enabled = IsUserNameInDatabase
 
     End Sub
 
@@ -117,15 +117,15 @@ Partial Public Class Form_Main
 
     Public Sub RefreshUser()
 
-        Me.Text = "Doc-Manager" & " - v2.2" & If(User.GetCurrentUser IsNot Nothing, " - " & User.GetCurrentUser.Name, "")
+        Me.Text = ThisApplicationName & " - v" & ApplicationVersion & If(User.GetCurrentUser IsNot Nothing, " - " & User.GetCurrentUser.Name, "")
 
-        Dim CurrentUser As User = Me.GetSelectedUser
+        Dim SelectedUser As User = Me.GetSelectedUser
 
-        If CurrentUser Is Nothing Then Exit Sub
+        If SelectedUser Is Nothing Then Exit Sub
 
-        ToolStripTextBox_UserName.Text = CurrentUser.Name
-        ToolStripDropDownButtonLoadValue(ToolStripDropDownButton_UserViewLevel, CurrentUser.ViewLevel.ToString)
-        ToolStripDropDownButtonLoadValue(ToolStripDropDownButton_UserAccessLevel, CurrentUser.AccessLevel.ToString)
+        ToolStripTextBox_UserName.Text = SelectedUser.Name
+        ToolStripDropDownButtonLoadValue(ToolStripDropDownButton_UserViewLevel, SelectedUser.ViewLevel.ToString)
+        ToolStripDropDownButtonLoadValue(ToolStripDropDownButton_UserAccessLevel, SelectedUser.AccessLevel.ToString)
 
         'Passwort change fields clear
         TextBox_UserOldPassword.Text = ""
@@ -135,8 +135,8 @@ Partial Public Class Form_Main
 
         Dim Text As String = ""
         Text &= If(GetSelectedUser.Name = "", "Der namenlose Benutzer", "Der Benutzer " & Str.Quotes(GetSelectedUser.Name)) & " verfügt über " & Str.Quotes(User.GetAccessLevelClearText(GetSelectedUser.AccessLevel)) & "-Rechte und darf somit Dokumente betrachten"
-        Text &= If(GetSelectedUser.AccessLevel <= 1, ", bearbeiten", "")
-        Text &= If(GetSelectedUser.AccessLevel <= 0, " und löschen", ", aber nicht löschen")
+        Text &= If(GetSelectedUser.AccessLevel <= User.AccessLevelEnum.Manager, ", bearbeiten", "")
+        Text &= If(GetSelectedUser.AccessLevel <= User.AccessLevelEnum.Administrator, " und löschen", ", aber nicht löschen")
         Text &= ". "
         Text &= "Mit dem eingestellten Leserecht " & Str.Quotes(User.GetViewLevelClearText(GetSelectedUser.ViewLevel)) & " können Dokumente eingesehen werden, die als " & Str.Quotes(User.GetViewLevelClearText(GetSelectedUser.ViewLevel)) & " oder niedriger eingestuft sind. " & vbNewLine & vbNewLine
         Text &= If(GetSelectedUser.Name = "", "Der namenlose Benutzer", GetSelectedUser.Name) & " ist in " & FileVersion.GetAllFileVersionItems.FindAll(Function(x) x.Author = GetSelectedUser.Name).Count & " Dateiversionen als Autor eingetragen. "
@@ -159,8 +159,8 @@ Partial Public Class Form_Main
 
         Dim MinimumLengthNew As Integer = 4
 
-        Dim TextBox_UserNewPassword_need_for_name_user_dosnt_have_password As Boolean = GetSelectedUser.GetPassword = ""
-        Dim TextBox_UserOldPassword_false_value As Boolean = TextBox_UserOldPassword.Text = GetSelectedUser.GetPassword
+        Dim UserHasNoPassword As Boolean = GetSelectedUser.GetPassword = ""
+        Dim OldPasswordIsCorrect As Boolean = TextBox_UserOldPassword.Text = GetSelectedUser.GetPassword
         Dim TextBox_UserOldPasswordAtLeastLengthOld As Boolean = TextBox_UserOldPassword.Text.Count >= GetSelectedUser.GetPassword.Length
         Dim TextBox_UserNewPasswordAtLeastLengthNew As Boolean = TextBox_UserNewPassword.Text.Count >= MinimumLengthNew
         Dim TextBox_UserNewPasswordRepeatAtLeastLengthNewPasswort As Boolean = TextBox_UserNewPasswordAtLeastLengthNew And TextBox_UserNewPasswordRepeat.Text.Count >= TextBox_UserNewPassword.Text.Count
@@ -168,31 +168,29 @@ Partial Public Class Form_Main
         Dim ButtonConfirmIsEnabled As Boolean = TextBox_UserNewPasswordRepeatIsValid
 
         'REFRESH PASSWORD FIELDS
-        Dim Valid As Boolean
 
         TextBox_UserOldPassword.BackColor = BoxColorDefault
         TextBox_UserNewPassword.BackColor = BoxColorDefault
         TextBox_UserNewPasswordRepeat.BackColor = BoxColorDefault
-        Valid = False
-        If TextBox_UserNewPassword_need_for_name_user_dosnt_have_password = True Or (TextBox_UserOldPassword_false_value = True And TextBox_UserNewPasswordAtLeastLengthNew = False) Then TextBox_UserNewPassword.BackColor = BoxColorWrong
-        If TextBox_UserOldPassword_false_value = True And TextBox_UserNewPasswordAtLeastLengthNew = True Then TextBox_UserNewPasswordRepeat.BackColor = BoxColorRequire
-        If TextBox_UserOldPassword_false_value = True And TextBox_UserNewPassword_need_for_name_user_dosnt_have_password = False Then TextBox_UserOldPassword.BackColor = BoxColorCorrect
+        If UserHasNoPassword = True Or (OldPasswordIsCorrect = True And TextBox_UserNewPasswordAtLeastLengthNew = False) Then TextBox_UserNewPassword.BackColor = BoxColorWrong
+        If OldPasswordIsCorrect = True And TextBox_UserNewPasswordAtLeastLengthNew = True Then TextBox_UserNewPasswordRepeat.BackColor = BoxColorRequire
+        If OldPasswordIsCorrect = True And UserHasNoPassword = False Then TextBox_UserOldPassword.BackColor = BoxColorCorrect
         If TextBox_UserNewPasswordAtLeastLengthNew = True Then TextBox_UserNewPassword.BackColor = BoxColorCorrect
         If TextBox_UserNewPasswordRepeatIsValid = True Then TextBox_UserNewPasswordRepeat.BackColor = BoxColorCorrect
-        If TextBox_UserOldPasswordAtLeastLengthOld = True And TextBox_UserOldPassword_false_value = False Then TextBox_UserOldPassword.BackColor = BoxColorWrong
+        If TextBox_UserOldPasswordAtLeastLengthOld = True And OldPasswordIsCorrect = False Then TextBox_UserOldPassword.BackColor = BoxColorWrong
         If TextBox_UserNewPasswordRepeatAtLeastLengthNewPasswort = True And TextBox_UserNewPasswordRepeatIsValid = False Then TextBox_UserNewPassword.BackColor = BoxColorWrong
         If TextBox_UserNewPasswordRepeatAtLeastLengthNewPasswort = True And TextBox_UserNewPasswordRepeatIsValid = False Then TextBox_UserNewPasswordRepeat.BackColor = BoxColorWrong
 
-        TextBox_UserOldPassword.Enabled = TextBox_UserNewPassword_need_for_name_user_dosnt_have_password = False And DatabaseSourceSync.DatabaseInCloudPahtOk
-        TextBox_UserNewPassword.Enabled = (TextBox_UserOldPassword_false_value) And DatabaseSourceSync.DatabaseInCloudPahtOk
+        TextBox_UserOldPassword.Enabled = UserHasNoPassword = False And DatabaseSourceSync.DatabaseInCloudPahtOk
+        TextBox_UserNewPassword.Enabled = (OldPasswordIsCorrect) And DatabaseSourceSync.DatabaseInCloudPahtOk
         TextBox_UserNewPasswordRepeat.Enabled = TextBox_UserNewPasswordAtLeastLengthNew And DatabaseSourceSync.DatabaseInCloudPahtOk
         Button_UserPasswordChangeConfirm.Enabled = ButtonConfirmIsEnabled And DatabaseSourceSync.DatabaseInCloudPahtOk
 
-        TextBox_UserOldPassword.Visible = TextBox_UserNewPassword_need_for_name_user_dosnt_have_password = False
-        Label_UserOldPassword.Visible = TextBox_UserNewPassword_need_for_name_user_dosnt_have_password = False
+        TextBox_UserOldPassword.Visible = UserHasNoPassword = False
+        Label_UserOldPassword.Visible = UserHasNoPassword = False
 
-        If TextBox_UserOldPassword_false_value = False Then TextBox_UserNewPassword.Text = ""
-        If TextBox_UserOldPassword_false_value = False Then TextBox_UserNewPasswordRepeat.Text = ""
+        If OldPasswordIsCorrect = False Then TextBox_UserNewPassword.Text = ""
+        If OldPasswordIsCorrect = False Then TextBox_UserNewPasswordRepeat.Text = ""
 
         If TextBox_UserNewPasswordAtLeastLengthNew = False Then TextBox_UserNewPasswordRepeat.Text = ""
 
@@ -307,9 +305,9 @@ Partial Public Class Form_Main
 
 
         'CLEAR LAST SCROLL ROW IF NEW DOCUMENT
-        Static FileVersionLast As Database.Form = Nothing
-        If Not FileVersionLast Is GetSelectedDocumentForm() Then
-            FileVersionLast = GetSelectedDocumentForm()
+        Static LastDocumentForm As Database.Form = Nothing
+        If Not LastDocumentForm Is GetSelectedDocumentForm() Then
+            LastDocumentForm = GetSelectedDocumentForm()
             If DataGridView_FileVersion.Rows(0).Visible Then DataGridView_FileVersion.FirstDisplayedScrollingRowIndex = 0
             DataGridView_FileVersion.ClearSelection()
         End If

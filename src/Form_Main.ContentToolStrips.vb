@@ -145,7 +145,7 @@ MessageBoxIcon.Information)
         RefreshView()
     End Sub
 
-    Private Sub ToolStripTextBox_DocumentId_KeyPress(sender As Object, e As KeyEventArgs) Handles ToolStripTextBox_DocumentId.KeyDown
+    Private Sub ToolStripTextBox_DocumentId_KeyDown(sender As Object, e As KeyEventArgs) Handles ToolStripTextBox_DocumentId.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Enter reuses the Validated logic and passes e as Nothing, which the handler does not
             ' read.
@@ -180,7 +180,7 @@ MessageBoxIcon.Information)
     ' =================================================================================================
     ' ToolStripDocumentSettings
     ' =================================================================================================    
-    Private Sub ApplyFunctionToSelectedOrCheckedDocuments(Func As Action(Of DocManager.Database.Document))
+    Private Sub ApplyFunctionToSelectedOrCheckedDocuments(ApplyToDocument As Action(Of DocManager.Database.Document))
         ' This list is used only for its count, which includes checked nodes without a document.
         ' The loop below re-reads the checked nodes and skips those. The prompt appears only in
         ' checkbox mode with at least one checked node. Answering No applies the change to the
@@ -199,11 +199,11 @@ MessageBoxIcon.Information)
                 If node.GetDocumentOrLinkedDocument() Is Nothing Then
                     Continue For
                 End If
-                Func.Invoke(node.GetDocumentOrLinkedDocument)
+                ApplyToDocument.Invoke(node.GetDocumentOrLinkedDocument)
             Next
         Else
             ' Apply function to selected node
-            Func.Invoke(GetSelectedDocument)
+            ApplyToDocument.Invoke(GetSelectedDocument)
         End If
     End Sub
 
@@ -281,7 +281,7 @@ MessageBoxIcon.Information)
         ' The Tag must match a ViewLevelEnum member name exactly, case included, or Enum.Parse
         ' throws. The same Tag is then shown as the dropdown's current value. Only the selected
         ' user is changed, never checked ones.
-        GetSelectedUser().SetViewLevel(CInt([Enum].Parse(GetType(User.ViewLevelEnum), sender.Tag)))
+        GetSelectedUser().SetViewLevel([Enum].Parse(GetType(User.ViewLevelEnum), sender.Tag))
         ToolStripDropDownButtonLoadValue(sender.OwnerItem, sender.Tag)
         RefreshView()
     End Sub
@@ -292,7 +292,7 @@ MessageBoxIcon.Information)
     ToolStripMenuItem_UserAccessLevelViewer.Click
         ' The Tag must match an AccessLevelEnum member name exactly, case included, or Enum.Parse
         ' throws. The same Tag is shown as the dropdown's current value.
-        GetSelectedUser().SetAccessLevel(CInt([Enum].Parse(GetType(User.AccessLevelEnum), sender.Tag)))
+        GetSelectedUser().SetAccessLevel([Enum].Parse(GetType(User.AccessLevelEnum), sender.Tag))
         ToolStripDropDownButtonLoadValue(sender.OwnerItem, sender.Tag)
         RefreshView()
     End Sub
@@ -332,7 +332,7 @@ MessageBoxIcon.Information)
     ' =================================================================================================
     ' ToolStripFormularTemplate
     ' ================================================================================================= 
-    Private Sub ToolStripComboBox_FormTemplate_SelectedValueChanged(sender As Object, e As EventArgs) Handles ToolStripComboBox_FormTemplate.SelectedIndexChanged
+    Private Sub ToolStripComboBox_FormTemplate_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ToolStripComboBox_FormTemplate.SelectedIndexChanged
         Dim newValue As String = ToolStripComboBox_FormTemplate.SelectedItem
         If GetSelectedDocumentForm.FormTemplateName <> newValue Then 'prevent multi execution
             GetSelectedDocumentForm.ChangeFormTemplate(newValue)
@@ -341,22 +341,22 @@ MessageBoxIcon.Information)
     End Sub
 
     Private Sub ToolStripComboBox_FormTemplate_Validated(sender As Object, e As EventArgs) Handles ToolStripComboBox_FormTemplate.Validated
-        ' textIsNew ends up True when the typed text, cut of trailing spaces, equals an existing
+        ' TextMatchesExistingTemplate ends up True when the typed text, cut of trailing spaces, equals an existing
         ' template name ignoring case. Only text that matches none of them renames the selected
         ' template. For example, with "Standard" listed, typing "standard " renames nothing.
-        Dim textIsNew As Boolean = False
+        Dim TextMatchesExistingTemplate As Boolean = False
         For Each Item As String In ToolStripComboBox_FormTemplate.Items
-            If Item.ToString().ToLower = Str.CutFollowingSpace(ToolStripComboBox_FormTemplate.Text).ToLower() Then
-                textIsNew = True
+            If Item.ToLower = Str.CutFollowingSpace(ToolStripComboBox_FormTemplate.Text).ToLower() Then
+                TextMatchesExistingTemplate = True
             End If
         Next
-        If Not textIsNew Then 'renaming selected Template
+        If Not TextMatchesExistingTemplate Then 'renaming selected Template
             GetSelectedDocumentForm.RenameFormTemplate(Str.CutFollowingSpace(ToolStripComboBox_FormTemplate.Text))
         End If
         RefreshView()
     End Sub
 
-    Private Sub ToolStripComboBox_FormTemplate_KeyPress(sender As Object, e As KeyEventArgs) Handles ToolStripComboBox_FormTemplate.KeyDown
+    Private Sub ToolStripComboBox_FormTemplate_KeyDown(sender As Object, e As KeyEventArgs) Handles ToolStripComboBox_FormTemplate.KeyDown
         If e.KeyCode = Keys.Enter Then
             ToolStripComboBox_FormTemplate_Validated(sender, Nothing)
         End If

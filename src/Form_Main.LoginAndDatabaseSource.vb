@@ -8,9 +8,7 @@ Imports Spire.Doc.Fields
 Imports Spire.Pdf
 Imports Spire.Pdf.Graphics
 Imports Spire.Presentation
-Imports Spire.Simple
 Imports Spire.Xls
-Imports _Calrito
 Imports Path = System.IO.Path
 
 Partial Public Class Form_Main
@@ -25,8 +23,7 @@ Partial Public Class Form_Main
         Button_DatabaseSourceLicenceText.Text = If(GetCurrentLicence() IsNot Nothing, GetCurrentLicence.ToString.Replace(vbNewLine, " - "), "<keine Lizenz>")
         If Not LockCheckBox_DatabaseSourceEncryptDocuments Then
             Dim DocumentsEncrypted As Boolean = If(GetCurrentDatabaseRootNode IsNot Nothing, GetCurrentDatabaseRootNode.DatabaseInfo.DocumentsEncrypted, False)
-            Dim CheckBoxChecked As Boolean = CheckBox_DatabaseSourceEncryptDocuments.Checked
-            If Not DocumentsEncrypted = CheckBoxChecked Then _
+            If Not DocumentsEncrypted = CheckBox_DatabaseSourceEncryptDocuments.Checked Then _
                 CheckBox_DatabaseSourceEncryptDocuments.Checked = DocumentsEncrypted
         End If
 
@@ -192,7 +189,7 @@ Partial Public Class Form_Main
         End If
     End Sub
 
-    Private Sub ComboBox_HomeUserName_TextChanged(sender As Object, e As EventArgs) _
+    Private Sub ComboBox_HomeUserName_SelectedValueChanged(sender As Object, e As EventArgs) _
         Handles ComboBox_LoginUserName.SelectedValueChanged
         TextBox_LoginUserPassword.Focus()
     End Sub
@@ -225,7 +222,7 @@ Partial Public Class Form_Main
 
                 If CurrentView = ViewEnum.Login Then ToolStripButton_ToolBarIconDocuments_Click(Nothing, Nothing)
 
-                If CDate(My.Settings.RemindToDoBackupLastBackupNotificationDate) = CDate(Nothing) Then _
+                If My.Settings.RemindToDoBackupLastBackupNotificationDate = Nothing Then _
                     My.Settings.RemindToDoBackupLastBackupNotificationDate = Date.Parse(Now.ToString("dd.MM.yyyy"))
                 If CheckBox_DatabaseSourceBackupRemindEnabled.Checked _
                    And DatabaseSourceSync.DatabaseInCloudPahtOk _

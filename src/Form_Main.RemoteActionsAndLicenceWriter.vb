@@ -31,9 +31,9 @@ Partial Public Class Form_Main
     ''' request runs in the background; a failed one changes nothing.
     ''' </summary>
     Public Sub HitAnalytics(Save As Boolean)
-        If StartAnalytics AndAlso Not Save Then Exit Sub
-        Dim Action As String = If(StartAnalytics, "save", "start")
-        StartAnalytics = True
+        If AnalyticsStartReported AndAlso Not Save Then Exit Sub
+        Dim Action As String = If(AnalyticsStartReported, "save", "start")
+        AnalyticsStartReported = True
         Task.Run(Sub()
                      Try
                          Using Client As New WebClient
@@ -49,8 +49,8 @@ Partial Public Class Form_Main
     ''' each line is a message that is shown to the user. A failed request changes nothing.
     ''' </summary>
     Public Sub RunRemoteActions()
-        If Not StartUp Then Exit Sub
-        StartUp = False
+        If Not RemoteActionsPending Then Exit Sub
+        RemoteActionsPending = False
         Task.Run(Sub()
                      Try
                          Dim Actions As String

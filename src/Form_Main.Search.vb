@@ -113,25 +113,25 @@ Partial Public Class Form_Main
         Next
 
         'Wiederverwendbare Zwischenlösung
-        Static LastTokenNodes As New List(Of SearchResultStruct)
+        Static LastSearchResults As New List(Of SearchResultItem)
 
-        Dim LastFilter As String = ToolStripComboBox_TreeViewDocumentsFilter.Text
+        Dim FilterText As String = ToolStripComboBox_TreeViewDocumentsFilter.Text
 
         Dim EvaluationString As String = ToolStripTextBox_TreeViewDocumentsSearch.Text & " - " & ToolStripComboBox_TreeViewDocumentsFilter.Text & " - " & ToolStripDropDownButton_TreeViewDocumentsSearchFilter.Tag
         Static LastEvaluationString As String = ""
         ' Scores are only recomputed when the search text, the filter or the mode tag changes, or
         ' the tree holds other documents and links than the stored list. Otherwise the stored
         ' order is reused and only the tree is rebuilt.
-        If LastEvaluationString <> EvaluationString OrElse Not New HashSet(Of Database.Node)(TokenNodes).SetEquals(LastTokenNodes.Select(Function(x) x.Node)) Then
+        If LastEvaluationString <> EvaluationString OrElse Not New HashSet(Of Database.Node)(TokenNodes).SetEquals(LastSearchResults.Select(Function(x) x.Node)) Then
 
             LastEvaluationString = EvaluationString
 
             'Berechne Score neu
-            LastTokenNodes.Clear()
+            LastSearchResults.Clear()
 
             'Hinzufügen nur, wenn Filter gesetzt
             For Each Node As Database.Node In TokenNodes
-                LastTokenNodes.Add(New SearchResultStruct With {.Node = Node, .Credits = 0})
+                LastSearchResults.Add(New SearchResultItem With {.Node = Node, .Credits = 0})
             Next
 
             '#Start
@@ -145,7 +145,7 @@ Partial Public Class Form_Main
 
             'Standart
             SearchText = ToolStripTextBox_TreeViewDocumentsSearch.Text
-            ' The placeholder text counts as an empty search, as "Filter ..." does at 195.
+            ' The placeholder text counts as an empty search, as "Filter ..." does for the filter below.
             If SearchText = "Suche ..." Then
                 SearchText = ""
             End If
@@ -167,8 +167,7 @@ Partial Public Class Form_Main
                 'Reset
                 SearchValue = Nothing
                 'Parse date
-                Dim InText As String = SearchText
-                Date.TryParse(InText, SearchValue)
+                Date.TryParse(SearchText, SearchValue)
                 ' A failed TryParse leaves the minimum date, which compares equal to Nothing here.
                 If Not SearchValue = Nothing Then
                     'Allow
@@ -198,16 +197,16 @@ Partial Public Class Form_Main
             SearchInvariance = 0.000000000001
 
             'Standart
-            If LastFilter = "Filter ..." Then
-                LastFilter = ""
+            If FilterText = "Filter ..." Then
+                FilterText = ""
             End If
-            If LastFilter = "" Then
+            If FilterText = "" Then
 
                 'ComboBox etwas gefärbt, wohler Filter?
 
             Else
                 ' Green means the filter is a known entry, light red means it is not.
-                If ToolStripComboBox_TreeViewDocumentsFilter.Items.Contains(LastFilter) Then
+                If ToolStripComboBox_TreeViewDocumentsFilter.Items.Contains(FilterText) Then
                     ToolStripComboBox_TreeViewDocumentsFilter.BackColor = Color.FromArgb(240, 255, 240)
                 Else
                     ToolStripComboBox_TreeViewDocumentsFilter.BackColor = Color.FromArgb(255, 240, 240)
@@ -215,7 +214,7 @@ Partial Public Class Form_Main
             End If
 
             'Durchgehe alle Tokens
-            For Each SearchResult As SearchResultStruct In LastTokenNodes
+            For Each SearchResult As SearchResultItem In LastSearchResults
 
                 'Variabeln basierend auf der Evaluation
                 Dim Document As Database.Document = SearchResult.Node.GetDocumentOrLinkedDocument
@@ -231,7 +230,7 @@ Partial Public Class Form_Main
 
                 'Suchtext
                 Dim PossibleFormItem As Database.FormItem
-                If LastFilter = "" Then
+                If FilterText = "" Then
                     ' Name and id bonuses only apply without a filter. An id substring needs at
                     ' least 3 characters, and an exact id adds 5 on top of the other bonuses.
                     ValueString = Document.Name & " " & Document.Id
@@ -254,7 +253,7 @@ Partial Public Class Form_Main
                     'Gewicht Id
                     SearchResult.Credits += Math.Max(0, SearchEngine.TextComparator(SearchText, Document.Id))
 
-                ElseIf LastFilter = "Name alphabetisch" Then
+                ElseIf FilterText = "Name alphabetisch" Then
 
                     'Wert
                     ValueString = Document.Name & " " & Document.Id
@@ -262,7 +261,7 @@ Partial Public Class Form_Main
                     'Sort
                     SearchValue = Nothing
 
-                ElseIf LastFilter = "Letzte Änderung" Then
+                ElseIf FilterText = "Letzte Änderung" Then
 
                     'Value
                     ValueString = Document.GetLastChangeDate.ToString("yyyy-MM-dd HH:mm:ss.ffff")
@@ -270,7 +269,7 @@ Partial Public Class Form_Main
                     'Sort
                     If SearchValue Is Nothing Then SearchValue = Now
 
-                ElseIf LastFilter = "Letzte Versionsänderung" Then
+                ElseIf FilterText = "Letzte Versionsänderung" Then
 
                     'Value
                     ValueString = Document.File.GetLatestFileVersionChange.ToString("yyyy-MM-dd HH:mm:ss.ffff")
@@ -281,7 +280,7 @@ Partial Public Class Form_Main
                 Else
 
                     'Eigene Definitionen
-                    PossibleFormItem = Document.Forms.FormItems.Find(Function(x) x.Name = LastFilter)
+                    PossibleFormItem = Document.Forms.FormItems.Find(Function(x) x.Name = FilterText)
 
                     ' The form item whose Name equals the filter name supplies the value. With no
                     ' search value, the target becomes 1000000, so in About mode larger numbers
@@ -354,7 +353,7 @@ Partial Public Class Form_Main
 
                     Case TypeOf SearchValue Is Date
 
-                        'Light Blue
+                        'Light Green
                         ToolStripTextBox_TreeViewDocumentsSearch.BackColor = Color.FromArgb(240, 255, 240)
 
                         Dim SearchDate As Date = SearchValue
@@ -404,7 +403,7 @@ Partial Public Class Form_Main
 
                     Case TypeOf SearchValue Is String
 
-                        'Light Blue
+                        'Light Yellow
                         ToolStripTextBox_TreeViewDocumentsSearch.BackColor = Color.FromArgb(255, 255, 240)
 
                         Dim SearchString As String = SearchValue
@@ -465,7 +464,7 @@ Partial Public Class Form_Main
             Next
 
             'Onfiy valid
-            For Each Item As SearchResultStruct In LastTokenNodes
+            For Each Item As SearchResultItem In LastSearchResults
                 If Double.IsNaN(Item.Credits) Or Double.IsInfinity(Item.Credits) Then
                     ' With NaN, both the equal and greater-than tests in the comparer fail, so it
                     ' returns 1 both ways; forcing 0 keeps the sort consistent.
@@ -475,21 +474,21 @@ Partial Public Class Form_Main
 
             'Auswerten und formatieren der Ergebnisse
             'Soriteren
-            LastTokenNodes.Sort(Function(a, b)
-                                    ' List.Sort is not stable, so equal scores could swap places;
-                                    ' the tiny per-token offset added at 429 keeps scores apart,
-                                    ' so ties keep their tree order.
-                                    If a.Credits = b.Credits Then
-                                        Return 0 'Bei gleichen Nominaterten Beiden scores immer gleich, Wird nicht geuapdatet
-                                    ElseIf a.Credits > b.Credits Then
-                                        Return -1
-                                    Else
-                                        Return 1
-                                    End If
-                                End Function)
+            LastSearchResults.Sort(Function(a, b)
+                                       ' List.Sort is not stable, so equal scores could swap places;
+                                       ' the tiny per-token offset (SearchInvariance) keeps scores apart,
+                                       ' so ties keep their tree order.
+                                       If a.Credits = b.Credits Then
+                                           Return 0 'Bei gleichen Nominaterten Beiden scores immer gleich, Wird nicht geuapdatet
+                                       ElseIf a.Credits > b.Credits Then
+                                           Return -1
+                                       Else
+                                           Return 1
+                                       End If
+                                   End Function)
 
             'Normaliseren
-            For Each Item As SearchResultStruct In LastTokenNodes
+            For Each Item As SearchResultItem In LastSearchResults
 
                 'Normalisieren
                 Item.Credits /= HigestScore
@@ -507,10 +506,10 @@ Partial Public Class Form_Main
             Next
 
             'Sort special 
-            If LastFilter = "Name alphabetisch" Then
+            If FilterText = "Name alphabetisch" Then
 
                 'Durchgehen
-                LastTokenNodes.Sort(Function(a, b)
+                LastSearchResults.Sort(Function(a, b)
                                         'Treeviewnode identify
                                         Dim DocumentA As Database.Document = a.Node.GetDocumentOrLinkedDocument
                                         ' Entries without a document go to the end of the
@@ -527,7 +526,7 @@ Partial Public Class Form_Main
                                         Return String.Compare(DocumentA.Name & " " & DocumentA.Id, DocumentB.Name & " " & DocumentB.Id, True)
                                     End Function)
 
-                For Each Item As SearchResultStruct In LastTokenNodes
+                For Each Item As SearchResultItem In LastSearchResults
                     ' Every entry gets 1, so under alphabetical order all are drawn black and
                     ' bold.
                     Item.Credits = 1
@@ -537,7 +536,7 @@ Partial Public Class Form_Main
 
         'hide selectionsi
         TreeView_Documents.BeginUpdate()
-        ' The selection is cleared during the rebuild and set back at 541.
+        ' The selection is cleared during the rebuild and set back after it.
         Dim SelectedTreeNode As TreeNode = TreeView_Documents.SelectedNode
         'Disable selection
         TreeView_Documents.SelectedNode = Nothing
@@ -549,12 +548,12 @@ Partial Public Class Form_Main
             Node.Remove()
         Next
 
-        For Each SearchResult As SearchResultStruct In LastTokenNodes
+        For Each SearchResult As SearchResultItem In LastSearchResults
 
             Dim TreeNode As TreeNode = SearchResult.Node.GetBindedTreeViewNode
 
             'Show Text
-            Dim Percentage As Integer = CInt((1 - SearchResult.Credits) * 210)
+            Dim GreyLevel As Integer = CInt((1 - SearchResult.Credits) * 210)
 
             'Change font according presence
             Dim BoldState As Boolean = (SearchResult.Credits) > 0.25
@@ -564,8 +563,8 @@ Partial Public Class Form_Main
 
             ' Credits are now between 0 and 1, so the grey level stays between 0 and 210. 1 gives
             ' black, 0.5 gives 105 and 0 gives light grey.
-            TreeNode.ForeColor = Color.FromArgb(Percentage, Percentage, Percentage)
-            If LastFilter = "Letzte Änderung" Then
+            TreeNode.ForeColor = Color.FromArgb(GreyLevel, GreyLevel, GreyLevel)
+            If FilterText = "Letzte Änderung" Then
                 ' Documents created within the last 7 days are drawn dark green instead of their
                 ' grey level.
                 If SearchResult.Node.Document IsNot Nothing AndAlso Now.Subtract(SearchResult.Node.Document.DateOfCreation) < TimeSpan.FromDays(7) Then

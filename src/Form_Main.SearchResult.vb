@@ -1,21 +1,21 @@
 Partial Public Class Form_Main
     Inherits System.Windows.Forms.Form
 
-    Private Sub RefreshViewDelayedForSearchTimerTick(db As Object, e As EventArgs)
-        ' db is switched off before the refresh, so RefreshView always runs with db.Enabled
+    Private Sub RefreshViewDelayedForSearchTimerTick(sender As Object, e As EventArgs)
+        ' The timer is switched off before the refresh, so RefreshView always runs with its Enabled
         ' already False.
-        db.Enabled = False
+        sender.Enabled = False
         ' The argument is True only when IsSearchingProcessIsActive reports no running search.
         ' While a search is still active, RefreshView receives False.
         RefreshView(Not IsSearchingProcessIsActive())
     End Sub
 
     ''' <summary>
-    ''' This is declared as a Class despite its name, so instances are reference types. Assigning or
+    ''' This is a Class, so instances are reference types. Assigning or
     ''' passing one shares the same Node and Credits instead of copying them. Node defaults to
     ''' Nothing and Credits to 0 until they are set.
     ''' </summary>
-    Public Class SearchResultStruct
+    Public Class SearchResultItem
         Public Property Node As Database.Node
         Public Property Credits As Double
     End Class

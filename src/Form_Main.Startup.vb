@@ -30,8 +30,8 @@ Partial Public Class Form_Main
     Private LockCheckBox_DatabaseSourceEncryptDocuments As Boolean = False
 
     Private ToolStripButton_UpDown_WasDoubleClicked As Boolean = False
-    Private StartAnalytics As Boolean = False
-    Private StartUp As Boolean = True
+    Private AnalyticsStartReported As Boolean = False
+    Private RemoteActionsPending As Boolean = True
 
     Public Sub New()
         InitializeComponent()
@@ -64,7 +64,7 @@ Partial Public Class Form_Main
                                                                 Return Nothing
                                                             End Function
 
-        Me.Text = "Doc-Manager - v2.2"
+        Me.Text = ThisApplicationName & " - v" & ApplicationVersion
         Me.SplitContainer_TreeviewAndContent.SplitterDistance = 400
 
         'Test, ob Einstellungsdatei user.config im Programmordner abglegt ist
@@ -156,8 +156,8 @@ Partial Public Class Form_Main
         CheckBox_DatabaseSourceBackupRemindEnabled.Checked = My.Settings.RemindToDoBackup
         ' NumericUpDown.Value throws ArgumentOutOfRangeException outside Minimum to Maximum, so
         ' the stored settings must stay within the control limits.
-        NumericUpDown_DatabaseSourceBackupRemindDays.Value = CType(My.Settings.RemindToDoBackupIntervall, Decimal)
-        NumericUpDown_DatabaseSourceAutoShowTreeDeepth.Value = CType(My.Settings.AutoShowTreeDeepth, Decimal)
+        NumericUpDown_DatabaseSourceBackupRemindDays.Value = My.Settings.RemindToDoBackupIntervall
+        NumericUpDown_DatabaseSourceAutoShowTreeDeepth.Value = My.Settings.AutoShowTreeDeepth
         ' SelectedIndex accepts only -1 or a valid item index. The Select Case below handles the
         ' values 0, 1 and 2.
         ComboBox_DatabaseSourceWindowsState.SelectedIndex = My.Settings.WindowState
@@ -179,14 +179,14 @@ Partial Public Class Form_Main
             Case 1
                 ' Interval is in milliseconds, so 5000 switches to Normal after 5 s. The tick
                 ' handler stops the timer first, so the switch happens only once.
-                Dim WaitOneSecondToRefreshWindowStateTimer As New System.Windows.Forms.Timer
-                WaitOneSecondToRefreshWindowStateTimer.Interval = 5000
-                AddHandler WaitOneSecondToRefreshWindowStateTimer.Tick, Sub()
-                                                                            WaitOneSecondToRefreshWindowStateTimer.Stop()
-                                                                            Me.WindowState = System.Windows.Forms.FormWindowState.Normal
-                                                                        End Sub
+                Dim RestoreNormalWindowStateTimer As New System.Windows.Forms.Timer
+                RestoreNormalWindowStateTimer.Interval = 5000
+                AddHandler RestoreNormalWindowStateTimer.Tick, Sub()
+                                                                   RestoreNormalWindowStateTimer.Stop()
+                                                                   Me.WindowState = System.Windows.Forms.FormWindowState.Normal
+                                                               End Sub
 
-                WaitOneSecondToRefreshWindowStateTimer.Start()
+                RestoreNormalWindowStateTimer.Start()
             Case 2
                 WindowState = FormWindowState.Maximized
         End Select

@@ -29,10 +29,10 @@ Partial Public Class Form_Main
         Dim Link As Database.Link = GetSelectedLink()
         Dim Document As Database.Document = GetSelectedDocument()
         Dim DocumentForm As Database.Form = GetSelectedDocumentForm()
-        Dim DocumentFormHeaderField As Database.FormItem = GetSelectedDocumentFormItem()
+        Dim DocumentFormItem As Database.FormItem = GetSelectedDocumentFormItem()
         Dim DocumentFile As Database.DocumentFile = GetSelectedDocumentFile()
         Dim DocumentFileVersion As Database.FileVersion = GetSelectedDocumentFileVersion()
-        Dim UserManagement As Database.User = GetSelectedUser()
+        Dim SelectedUser As Database.User = GetSelectedUser()
 
         ' With nobody logged in, all three flags are False. Only the controls set True
         ' unconditionally and those gated on "no user or administrator" stay usable.
@@ -79,13 +79,13 @@ Partial Public Class Form_Main
         Button_DatabaseSourceResetSettings.Enabled = True
 
         ' treeview------------------------------------------------------------------------------------------------
-        Dim checkedNodes As Boolean = ToolStripButton_TreeViewDocumentsCheckBox.Checked AndAlso GetAllCheckedNodes.Count > 0
+        Dim AnyNodeChecked As Boolean = ToolStripButton_TreeViewDocumentsCheckBox.Checked AndAlso GetAllCheckedNodes.Count > 0
         ToolStripButton_TreeViewDocumentsCheckBox.Enabled = (DocumentNodeInTreeView IsNot Nothing AndAlso DocumentNodeInTreeView.IsCheckable()) AndAlso (UserIsViewer)
         ' In checkbox mode with at least one checked node, open, print and save are enabled
         ' whatever document is selected.
-        ToolStripButton_TreeViewDocumentsOpen.Enabled = checkedNodes OrElse (GetSelectedDocument() IsNot Nothing AndAlso GetSelectedDocument().IsOpenable)
-        ToolStripButton_TreeViewDocumentsPrint.Enabled = checkedNodes OrElse (GetSelectedDocument() IsNot Nothing AndAlso GetSelectedDocument().IsPrintable)
-        ToolStripButton_TreeViewDocumentsSave.Enabled = checkedNodes OrElse (GetSelectedDocument() IsNot Nothing AndAlso GetSelectedDocument().IsSaveable)
+        ToolStripButton_TreeViewDocumentsOpen.Enabled = AnyNodeChecked OrElse (GetSelectedDocument() IsNot Nothing AndAlso GetSelectedDocument().IsOpenable)
+        ToolStripButton_TreeViewDocumentsPrint.Enabled = AnyNodeChecked OrElse (GetSelectedDocument() IsNot Nothing AndAlso GetSelectedDocument().IsPrintable)
+        ToolStripButton_TreeViewDocumentsSave.Enabled = AnyNodeChecked OrElse (GetSelectedDocument() IsNot Nothing AndAlso GetSelectedDocument().IsSaveable)
         ' Buttons that change the tree structure stay disabled while a search is active.
         ToolStripButton_TreeViewDocumentsAddDocument.Enabled = (DocumentNodeInTreeView IsNot Nothing AndAlso DocumentNodeInTreeView.IsAddable() AndAlso (Not IsSearchingProcessIsActive()))
         ToolStripButton_TreeViewDocumentsAddLink.Enabled = (DocumentNodeInTreeView IsNot Nothing AndAlso DocumentNodeInTreeView.IsAddable() AndAlso (Not IsSearchingProcessIsActive()))
@@ -133,12 +133,12 @@ Partial Public Class Form_Main
         ToolStripComboBox_FormTemplate.Enabled = (DocumentForm IsNot Nothing AndAlso DocumentForm.IsFormTemplateChangeable())
         ToolStripButton_FormTemplateCreate.Enabled = (DocumentForm IsNot Nothing AndAlso DocumentForm.IsFormTemplateCreateable())
         ToolStripButton_FormTemplateDelete.Enabled = (DocumentForm IsNot Nothing AndAlso DocumentForm.IsFormTemplateDeleteable)
-        ToolStripButton_FormTemplateAddFormItem.Enabled = (DocumentFormHeaderField IsNot Nothing AndAlso DocumentFormHeaderField.IsFormItemAddableToTemplatePossible())
+        ToolStripButton_FormTemplateAddFormItem.Enabled = (DocumentFormItem IsNot Nothing AndAlso DocumentFormItem.IsFormItemAddableToTemplatePossible())
         ToolStripButton_FormItemCreate.Enabled = DocumentForm IsNot Nothing AndAlso DocumentForm.IsAddable
-        ToolStripButton_FormItemDelete.Enabled = DocumentFormHeaderField IsNot Nothing AndAlso DocumentFormHeaderField.IsDeleteable
-        ToolStripButton_FormItemDeleteFromAllForms.Enabled = DocumentFormHeaderField IsNot Nothing AndAlso DocumentFormHeaderField.IsDeleteable
-        ToolStripButton_FormItemUp.Enabled = DocumentFormHeaderField IsNot Nothing AndAlso DocumentFormHeaderField.IsMoveUpable
-        ToolStripButton_FormItemDown.Enabled = DocumentFormHeaderField IsNot Nothing AndAlso DocumentFormHeaderField.IsMoveDownable
+        ToolStripButton_FormItemDelete.Enabled = DocumentFormItem IsNot Nothing AndAlso DocumentFormItem.IsDeleteable
+        ToolStripButton_FormItemDeleteFromAllForms.Enabled = DocumentFormItem IsNot Nothing AndAlso DocumentFormItem.IsDeleteable
+        ToolStripButton_FormItemUp.Enabled = DocumentFormItem IsNot Nothing AndAlso DocumentFormItem.IsMoveUpable
+        ToolStripButton_FormItemDown.Enabled = DocumentFormItem IsNot Nothing AndAlso DocumentFormItem.IsMoveDownable
 
         ' document file / file version
         Column_FileNote.ReadOnly = (DocumentFile Is Nothing OrElse DocumentFile.IsFileVersionEditable() = False)
@@ -165,17 +165,17 @@ Partial Public Class Form_Main
         ToolStripButton_PreviewRefresh.Enabled = (GetSelectedDocumentFileVersionForPreview() IsNot Nothing AndAlso GetSelectedDocumentFileVersionForPreview().IsOpenable)
 
         ' user
-        ToolStripTextBox_UserName.ReadOnly = (UserManagement Is Nothing OrElse UserManagement.IsUserNameChangeable = False)
-        ToolStripDropDownButton_UserViewLevel.Enabled = (UserManagement IsNot Nothing AndAlso UserManagement.IsViewLevelChangeable)
-        ToolStripMenuItem_UserViewLevelSecret.Enabled = (UserManagement IsNot Nothing AndAlso UserManagement.IsViewLevelChangeableTo(Database.User.ViewLevelEnum.Secret))
-        ToolStripMenuItem_UserViewLevelConfidential.Enabled = (UserManagement IsNot Nothing AndAlso UserManagement.IsViewLevelChangeableTo(Database.User.ViewLevelEnum.Confidential))
-        ToolStripMenuItem_UserViewLevelInternal.Enabled = (UserManagement IsNot Nothing AndAlso UserManagement.IsViewLevelChangeableTo(Database.User.ViewLevelEnum.Internal))
-        ToolStripMenuItem_UserViewLevelExternal.Enabled = (UserManagement IsNot Nothing AndAlso UserManagement.IsViewLevelChangeableTo(Database.User.ViewLevelEnum.External))
-        ToolStripMenuItem_UserViewLevelOfficial.Enabled = (UserManagement IsNot Nothing AndAlso UserManagement.IsViewLevelChangeableTo(Database.User.ViewLevelEnum.Official))
-        ToolStripDropDownButton_UserAccessLevel.Enabled = (UserManagement IsNot Nothing AndAlso UserManagement.IsAccessLevelChangeable)
-        ToolStripMenuItem_UserAccessLevelAdministrator.Enabled = (UserManagement IsNot Nothing AndAlso UserManagement.IsAccessLevelChangeableTo(Database.User.AccessLevelEnum.Administrator))
-        ToolStripMenuItem_UserAccessLevelManager.Enabled = (UserManagement IsNot Nothing AndAlso UserManagement.IsAccessLevelChangeableTo(Database.User.AccessLevelEnum.Manager))
-        ToolStripMenuItem_UserAccessLevelViewer.Enabled = (UserManagement IsNot Nothing AndAlso UserManagement.IsAccessLevelChangeableTo(Database.User.AccessLevelEnum.Viewer))
+        ToolStripTextBox_UserName.ReadOnly = (SelectedUser Is Nothing OrElse SelectedUser.IsUserNameChangeable = False)
+        ToolStripDropDownButton_UserViewLevel.Enabled = (SelectedUser IsNot Nothing AndAlso SelectedUser.IsViewLevelChangeable)
+        ToolStripMenuItem_UserViewLevelSecret.Enabled = (SelectedUser IsNot Nothing AndAlso SelectedUser.IsViewLevelChangeableTo(Database.User.ViewLevelEnum.Secret))
+        ToolStripMenuItem_UserViewLevelConfidential.Enabled = (SelectedUser IsNot Nothing AndAlso SelectedUser.IsViewLevelChangeableTo(Database.User.ViewLevelEnum.Confidential))
+        ToolStripMenuItem_UserViewLevelInternal.Enabled = (SelectedUser IsNot Nothing AndAlso SelectedUser.IsViewLevelChangeableTo(Database.User.ViewLevelEnum.Internal))
+        ToolStripMenuItem_UserViewLevelExternal.Enabled = (SelectedUser IsNot Nothing AndAlso SelectedUser.IsViewLevelChangeableTo(Database.User.ViewLevelEnum.External))
+        ToolStripMenuItem_UserViewLevelOfficial.Enabled = (SelectedUser IsNot Nothing AndAlso SelectedUser.IsViewLevelChangeableTo(Database.User.ViewLevelEnum.Official))
+        ToolStripDropDownButton_UserAccessLevel.Enabled = (SelectedUser IsNot Nothing AndAlso SelectedUser.IsAccessLevelChangeable)
+        ToolStripMenuItem_UserAccessLevelAdministrator.Enabled = (SelectedUser IsNot Nothing AndAlso SelectedUser.IsAccessLevelChangeableTo(Database.User.AccessLevelEnum.Administrator))
+        ToolStripMenuItem_UserAccessLevelManager.Enabled = (SelectedUser IsNot Nothing AndAlso SelectedUser.IsAccessLevelChangeableTo(Database.User.AccessLevelEnum.Manager))
+        ToolStripMenuItem_UserAccessLevelViewer.Enabled = (SelectedUser IsNot Nothing AndAlso SelectedUser.IsAccessLevelChangeableTo(Database.User.AccessLevelEnum.Viewer))
 
         ' disable ContentPages of documents in Hidden Mode
         TabPage_ContentDocumentForm.Enabled = (Document Is Nothing OrElse Document.Hidden = False)
@@ -327,14 +327,14 @@ Partial Public Class Form_Main
         ' change if needed
         If AddRemoveAllPagesNeeded Then
             ' Taken before Clear, because Clear removes the selected page.
-            Dim View As TabPage = TabControl.SelectedTab
+            Dim PreviouslySelectedTab As TabPage = TabControl.SelectedTab
             ' Mono's TabControl fails when the pages are cleared while one of its controls has the focus.
             If TabControl.ContainsFocus Then NoFocus.Focus()
             TabControl.TabPages.Clear()
             TabControl.TabPages.AddRange(TabPages)
             ' The previous tab is reselected only if it is part of the new set.
-            If TabControl.TabPages.Contains(View) Then
-                TabControl.SelectedTab = View
+            If TabControl.TabPages.Contains(PreviouslySelectedTab) Then
+                TabControl.SelectedTab = PreviouslySelectedTab
             End If
         End If
 
@@ -381,9 +381,9 @@ Partial Public Class Form_Main
         End If
 
         ' store selected nodes --------------------------------
-        Dim SelectedNode As String = ""
+        Dim SelectedNodeHash As String = ""
         If TreeView.SelectedNode IsNot Nothing Then
-            SelectedNode = GetHashOfNode(TreeView.SelectedNode.Tag)
+            SelectedNodeHash = GetHashOfNode(TreeView.SelectedNode.Tag)
         End If
 
         ' clear treeview and select new status of treenode --------------------------------
@@ -403,10 +403,10 @@ Partial Public Class Form_Main
         End If
 
         ' select root node, if no node was selected --------------------------------
-        If SelectedNode = "" AndAlso TreeView.Nodes.Count > 0 AndAlso TreeView.Nodes(0).Tag IsNot Nothing Then
+        If SelectedNodeHash = "" AndAlso TreeView.Nodes.Count > 0 AndAlso TreeView.Nodes(0).Tag IsNot Nothing Then
             ' The root has no parent node, so its hash is empty. An empty stored selection
             ' therefore already matches the root in the restore loop.
-            SelectedNode = GetHashOfNode(TreeView.Nodes(0).Tag)
+            SelectedNodeHash = GetHashOfNode(TreeView.Nodes(0).Tag)
         End If
 
         ' restore status of treenodes --------------------------------
@@ -433,7 +433,7 @@ Partial Public Class Form_Main
                     TreeNodeToWorkWith.Checked = True
                 End If
                 ' select node
-                If NodeHash = SelectedNode Then
+                If NodeHash = SelectedNodeHash Then
                     TreeView.SelectedNode = TreeNodeToWorkWith
                 End If
             Next
