@@ -341,9 +341,10 @@ MessageBoxIcon.Information)
     End Sub
 
     Private Sub ToolStripComboBox_FormTemplate_Validated(sender As Object, e As EventArgs) Handles ToolStripComboBox_FormTemplate.Validated
-        ' TextMatchesExistingTemplate ends up True when the typed text, cut of trailing spaces, equals an existing
-        ' template name ignoring case. Only text that matches none of them renames the selected
-        ' template. For example, with "Standard" listed, typing "standard " renames nothing.
+        ' TextMatchesExistingTemplate ends up True when the typed text, cut of trailing spaces,
+        ' equals an existing template name ignoring case. Only text that matches none of them
+        ' renames the selected template. For example, with "Standard" listed, typing "standard "
+        ' renames nothing.
         Dim TextMatchesExistingTemplate As Boolean = False
         For Each Item As String In ToolStripComboBox_FormTemplate.Items
             If Item.ToLower = Str.CutFollowingSpace(ToolStripComboBox_FormTemplate.Text).ToLower() Then

@@ -510,21 +510,21 @@ Partial Public Class Form_Main
 
                 'Durchgehen
                 LastSearchResults.Sort(Function(a, b)
-                                        'Treeviewnode identify
-                                        Dim DocumentA As Database.Document = a.Node.GetDocumentOrLinkedDocument
-                                        ' Entries without a document go to the end of the
-                                        ' alphabetical list.
-                                        If DocumentA Is Nothing Then
-                                            Return 1
-                                        End If
-                                        'Treeviewnode identify
-                                        Dim DocumentB As Database.Document = b.Node.GetDocumentOrLinkedDocument
-                                        If DocumentB Is Nothing Then
-                                            Return -1
-                                        End If
-                                        'Sort
-                                        Return String.Compare(DocumentA.Name & " " & DocumentA.Id, DocumentB.Name & " " & DocumentB.Id, True)
-                                    End Function)
+                                           'Treeviewnode identify
+                                           Dim DocumentA As Database.Document = a.Node.GetDocumentOrLinkedDocument
+                                           ' Entries without a document go to the end of the
+                                           ' alphabetical list.
+                                           If DocumentA Is Nothing Then
+                                               Return 1
+                                           End If
+                                           'Treeviewnode identify
+                                           Dim DocumentB As Database.Document = b.Node.GetDocumentOrLinkedDocument
+                                           If DocumentB Is Nothing Then
+                                               Return -1
+                                           End If
+                                           'Sort
+                                           Return String.Compare(DocumentA.Name & " " & DocumentA.Id, DocumentB.Name & " " & DocumentB.Id, True)
+                                       End Function)
 
                 For Each Item As SearchResultItem In LastSearchResults
                     ' Every entry gets 1, so under alphabetical order all are drawn black and

@@ -11,9 +11,9 @@ Partial Public Class Form_Main
     End Sub
 
     ''' <summary>
-    ''' This is a Class, so instances are reference types. Assigning or
-    ''' passing one shares the same Node and Credits instead of copying them. Node defaults to
-    ''' Nothing and Credits to 0 until they are set.
+    ''' This is a Class, so instances are reference types. Assigning or passing one shares the same
+    ''' Node and Credits instead of copying them. Node defaults to Nothing and Credits to 0 until
+    ''' they are set.
     ''' </summary>
     Public Class SearchResultItem
         Public Property Node As Database.Node
